@@ -1,0 +1,11 @@
+Imports System.Data.OleDb
+Imports Loguin.DAL
+
+Public Class ObterMotivoDesligamentoDao
+    Private Dt As DataTable
+    Private Command As New OleDbCommand
+    Private da As New OleDbDataAdapter
+    Private _transacao As OleDbTransaction = Nothing
+
+
+End Class

@@ -1,0 +1,59 @@
+Partial Class frmDFe
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents tm1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents btnVarrer As System.Windows.Forms.Button
+    Friend WithEvents NsControlButton2 As System.Windows.Forms.Button
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblResult As System.Windows.Forms.Label
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents btnAlterarNSu As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents lblMensagem As System.Windows.Forms.Button
+    Friend WithEvents gridNF As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents NsGroupBox3 As System.Windows.Forms.GroupBox
+    Private WithEvents SolarUIButtonRodape3 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents txtChaveNFe As Solar.Core.SolarTextBox_
+    Friend WithEvents btDownload As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents optNaoRealizada As System.Windows.Forms.RadioButton
+    Friend WithEvents optDesconhecimento As System.Windows.Forms.RadioButton
+    Friend WithEvents optConfirmacao As System.Windows.Forms.RadioButton
+    Friend WithEvents optNeutro As System.Windows.Forms.RadioButton
+    Friend WithEvents optCiencia As System.Windows.Forms.RadioButton
+    Friend WithEvents btnnUpLoad As System.Windows.Forms.Button
+    Friend WithEvents btnManifestar As System.Windows.Forms.Button
+    Friend WithEvents btnGravar As System.Windows.Forms.Button
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents nmMinutos As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chkProcessarDenovo As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIniciarLoguin As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCadastrarFornecedor As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPassivasDownload As System.Windows.Forms.CheckBox
+    Friend WithEvents chk3Meses As System.Windows.Forms.CheckBox
+    Friend WithEvents lblNaoRealizada As System.Windows.Forms.Label
+    Friend WithEvents lblDesconhecimento As System.Windows.Forms.Label
+    Friend WithEvents lblDownload As System.Windows.Forms.Label
+    Friend WithEvents lblCiencia As System.Windows.Forms.Label
+    Private WithEvents PictureBox10 As System.Windows.Forms.PictureBox
+    Private WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblEmissaoPropria As System.Windows.Forms.Label
+    Private WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Private WithEvents PictureBox9 As System.Windows.Forms.PictureBox
+    Private WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblUpload As System.Windows.Forms.Label
+    Friend WithEvents lblConfirmacao As System.Windows.Forms.Label
+    Private WithEvents PictureBox8 As System.Windows.Forms.PictureBox
+    Private WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblSemManifesto As System.Windows.Forms.Label
+
+End Class

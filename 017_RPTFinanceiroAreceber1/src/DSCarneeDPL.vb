@@ -1,0 +1,2 @@
+Partial Class DSCarneeDPL
+End Class

@@ -1,0 +1,20 @@
+Public Class AlterarPadrao_PadraoDreExceptions
+    Inherits Exception
+
+    Public Sub New()
+        'Cria uma instância de uma mensagem de erro padrão
+    End Sub
+
+    ''' <summary>
+    ''' Message is the text passed in, usually from a caught data-layer exception.
+    ''' </summary>
+    Public Sub New(ByVal message As String)
+        'Cria uma instancia com o erro informado na camada dao
+        MyBase.New(message)
+    End Sub
+
+    Public Sub New(ByVal message As String, ByVal inner As Exception)
+        MyBase.New(message, inner)
+    End Sub
+
+End Class

@@ -1,0 +1,473 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmPedidoLiberacao
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPedidoLiberacao))
+        Me.SolarBarraMenu = New Solar.Core.SolarPanel()
+        Me.NsLabel1 = New System.Windows.Forms.Label()
+        Me.SolarPanel2 = New Solar.Core.SolarPanel()
+        Me.NsControlButton2 = New System.Windows.Forms.Button()
+        Me.NsControlButton1 = New System.Windows.Forms.Button()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.SolarPanel1 = New Solar.Core.SolarPanel()
+        Me.lblUsuario = New System.Windows.Forms.Label()
+        Me.lblVersao = New System.Windows.Forms.Label()
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox()
+        Me.MetroLabel7 = New Solar.Core.SolarLabel()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.txtMotivo = New Solar.Core.SolarTextBox_()
+        Me.optPedir = New System.Windows.Forms.RadioButton()
+        Me.optLiberar = New System.Windows.Forms.RadioButton()
+        Me.btnGravar = New System.Windows.Forms.Button()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtSenha = New Solar.Core.SolarTextBox_()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtUsuario = New Solar.Core.SolarTextBox_()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.tm1 = New System.Windows.Forms.Timer(Me.components)
+        Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer()
+        Me.LineShape1 = New Microsoft.VisualBasic.PowerPacks.LineShape()
+        Me.lblLeft = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.SolarBarraMenu.SuspendLayout()
+        Me.SolarPanel2.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SolarPanel1.SuspendLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'SolarBarraMenu
+        '
+        Me.SolarBarraMenu.BackColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.SolarBarraMenu.Controls.Add(Me.NsLabel1)
+        Me.SolarBarraMenu.Controls.Add(Me.SolarPanel2)
+        Me.SolarBarraMenu.Controls.Add(Me.PictureBox1)
+        Me.SolarBarraMenu.Dock = System.Windows.Forms.DockStyle.Top
+        Me.SolarBarraMenu.Location = New System.Drawing.Point(0, 0)
+        Me.SolarBarraMenu.Name = "SolarBarraMenu"
+        Me.SolarBarraMenu.Size = New System.Drawing.Size(667, 42)
+        Me.SolarBarraMenu.TabIndex = 77952
+        '
+        'NsLabel1
+        '
+        Me.NsLabel1.Font = New System.Drawing.Font("Segoe UI", 19.25!, System.Drawing.FontStyle.Bold)
+        Me.NsLabel1.ForeColor = System.Drawing.Color.White
+        Me.NsLabel1.Location = New System.Drawing.Point(49, 3)
+        Me.NsLabel1.Name = "NsLabel1"
+        Me.NsLabel1.Size = New System.Drawing.Size(440, 33)
+        Me.NsLabel1.TabIndex = 18
+        Me.NsLabel1.Text = "Liberar Operação Bloqueada"
+        '
+        'SolarPanel2
+        '
+        Me.SolarPanel2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.SolarPanel2.BackColor = System.Drawing.Color.Transparent
+        Me.SolarPanel2.Controls.Add(Me.NsControlButton2)
+        Me.SolarPanel2.Controls.Add(Me.NsControlButton1)
+        Me.SolarPanel2.Location = New System.Drawing.Point(610, 9)
+        Me.SolarPanel2.Name = "SolarPanel2"
+        Me.SolarPanel2.Size = New System.Drawing.Size(50, 24)
+        Me.SolarPanel2.TabIndex = 17
+        '
+        'NsControlButton2
+        '
+        Me.NsControlButton2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.NsControlButton2.BackColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.NsControlButton2.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.NsControlButton2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.NsControlButton2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.NsControlButton2.ForeColor = System.Drawing.Color.White
+        Me.NsControlButton2.Image = CType(resources.GetObject("NsControlButton2.Image"), System.Drawing.Image)
+        Me.NsControlButton2.Location = New System.Drawing.Point(2, 1)
+        Me.NsControlButton2.Name = "NsControlButton2"
+        Me.NsControlButton2.Size = New System.Drawing.Size(23, 22)
+        Me.NsControlButton2.TabIndex = 78139
+        Me.NsControlButton2.UseVisualStyleBackColor = False
+        '
+        'NsControlButton1
+        '
+        Me.NsControlButton1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.NsControlButton1.BackColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.NsControlButton1.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.NsControlButton1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.NsControlButton1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.NsControlButton1.ForeColor = System.Drawing.Color.White
+        Me.NsControlButton1.Image = CType(resources.GetObject("NsControlButton1.Image"), System.Drawing.Image)
+        Me.NsControlButton1.Location = New System.Drawing.Point(26, 1)
+        Me.NsControlButton1.Name = "NsControlButton1"
+        Me.NsControlButton1.Size = New System.Drawing.Size(23, 22)
+        Me.NsControlButton1.TabIndex = 78138
+        Me.NsControlButton1.UseVisualStyleBackColor = False
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Image = My.Resources.Resources.liberacaoBranco128
+        Me.PictureBox1.Location = New System.Drawing.Point(7, 4)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(36, 33)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox1.TabIndex = 16
+        Me.PictureBox1.TabStop = False
+        '
+        'SolarPanel1
+        '
+        Me.SolarPanel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.SolarPanel1.Controls.Add(Me.lblUsuario)
+        Me.SolarPanel1.Controls.Add(Me.lblVersao)
+        Me.SolarPanel1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.SolarPanel1.Location = New System.Drawing.Point(0, 395)
+        Me.SolarPanel1.Name = "SolarPanel1"
+        Me.SolarPanel1.Size = New System.Drawing.Size(667, 28)
+        Me.SolarPanel1.TabIndex = 77953
+        '
+        'lblUsuario
+        '
+        Me.lblUsuario.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblUsuario.AutoSize = True
+        Me.lblUsuario.Font = New System.Drawing.Font("Segoe UI", 9.25!, System.Drawing.FontStyle.Bold)
+        Me.lblUsuario.ForeColor = System.Drawing.Color.White
+        Me.lblUsuario.Location = New System.Drawing.Point(316, 7)
+        Me.lblUsuario.Name = "lblUsuario"
+        Me.lblUsuario.Size = New System.Drawing.Size(117, 17)
+        Me.lblUsuario.TabIndex = 29
+        Me.lblUsuario.Text = "Usuário Logado : "
+        '
+        'lblVersao
+        '
+        Me.lblVersao.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.lblVersao.AutoSize = True
+        Me.lblVersao.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblVersao.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        Me.lblVersao.ForeColor = System.Drawing.Color.White
+        Me.lblVersao.Location = New System.Drawing.Point(12, 3)
+        Me.lblVersao.Name = "lblVersao"
+        Me.lblVersao.Size = New System.Drawing.Size(0, 20)
+        Me.lblVersao.TabIndex = 28
+        '
+        'PictureBox2
+        '
+        Me.PictureBox2.Image = My.Resources.Resources.chavePreto128
+        Me.PictureBox2.Location = New System.Drawing.Point(574, 47)
+        Me.PictureBox2.Name = "PictureBox2"
+        Me.PictureBox2.Size = New System.Drawing.Size(72, 61)
+        Me.PictureBox2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox2.TabIndex = 78120
+        Me.PictureBox2.TabStop = False
+        '
+        'MetroLabel7
+        '
+        Me.MetroLabel7.Font = New System.Drawing.Font("Segoe UI", 10.0!)
+        Me.MetroLabel7.FontSize = Solar.Core.SolarLabel.MetroLabelSize.Small
+        Me.MetroLabel7.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.MetroLabel7.Location = New System.Drawing.Point(24, 54)
+        Me.MetroLabel7.Name = "MetroLabel7"
+        Me.MetroLabel7.Size = New System.Drawing.Size(481, 57)
+        Me.MetroLabel7.TabIndex = 78119
+        Me.MetroLabel7.Text = "Preencha os campos abaixo, com o máximo de informação possível para " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "que este processo fique" & _
+    " bem documentado, e facilite a análise da pessoa" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "a quem irá solicitar a l" & _
+    "iberação, se este for o caso."
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Font = New System.Drawing.Font("Segoe UI", 10.0!)
+        Me.Label6.ForeColor = System.Drawing.Color.Navy
+        Me.Label6.Location = New System.Drawing.Point(24, 122)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(130, 19)
+        Me.Label6.TabIndex = 78123
+        Me.Label6.Text = "Motivo do Bloqueio"
+        '
+        'txtMotivo
+        '
+        Me.txtMotivo.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtMotivo.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.txtMotivo.ArrowPersonalized = False
+        Me.txtMotivo.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Normal
+        Me.txtMotivo.BackColor = System.Drawing.SystemColors.Window
+        Me.txtMotivo.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.txtMotivo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.txtMotivo.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        Me.txtMotivo.FontSize = Solar.Core.SolarTextBox_.MetroTextBoxSize.Big
+        Me.txtMotivo.Location = New System.Drawing.Point(28, 144)
+        Me.txtMotivo.MEUBloqueiaDigitacao = Solar.Core.SolarTextBox_.BloqueiaDigitacao.Desbloqueado
+        Me.txtMotivo.MEUDecimais = 2
+        Me.txtMotivo.MEUFocusColor = System.Drawing.Color.Gold
+        Me.txtMotivo.MEULostFocusColor = System.Drawing.Color.White
+        Me.txtMotivo.MEUObrigatorio = Solar.Core.SolarTextBox_.Obrigatorio.Sim
+        Me.txtMotivo.MEUPassaFoco = Solar.Core.SimNao.Nao
+        Me.txtMotivo.MEUPercentagem = Solar.Core.SolarTextBox_.SimNao2.Sim
+        Me.txtMotivo.MEUTipodeCampo = Solar.Core.SolarTextBox_.TipoCampo.Texto_Sem_Acento
+        Me.txtMotivo.Multiline = True
+        Me.txtMotivo.Name = "txtMotivo"
+        Me.txtMotivo.PassaFoco = Nothing
+        Me.txtMotivo.Size = New System.Drawing.Size(618, 191)
+        Me.txtMotivo.SizeHeight = 25
+        Me.txtMotivo.TabIndex = 78122
+        Me.txtMotivo.UF = Nothing
+        Me.txtMotivo.WaterMarkColor = System.Drawing.Color.Silver
+        Me.txtMotivo.WaterMarkOption = Solar.Core.SolarTextBox_.WaterMarkOP.CustomSemBorda
+        Me.txtMotivo.WaterMarkText = "Nome do Vendedor"
+        '
+        'optPedir
+        '
+        Me.optPedir.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.optPedir.ForeColor = System.Drawing.Color.SteelBlue
+        Me.optPedir.Location = New System.Drawing.Point(533, 340)
+        Me.optPedir.Name = "optPedir"
+        Me.optPedir.Size = New System.Drawing.Size(104, 16)
+        Me.optPedir.TabIndex = 78124
+        Me.optPedir.Text = "Pedir Liberação"
+        '
+        'optLiberar
+        '
+        Me.optLiberar.Checked = True
+        Me.optLiberar.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.optLiberar.ForeColor = System.Drawing.Color.SteelBlue
+        Me.optLiberar.Location = New System.Drawing.Point(448, 341)
+        Me.optLiberar.Name = "optLiberar"
+        Me.optLiberar.Size = New System.Drawing.Size(92, 16)
+        Me.optLiberar.TabIndex = 78125
+        Me.optLiberar.TabStop = True
+        Me.optLiberar.Text = "Vou Liberar"
+        '
+        'btnGravar
+        '
+        Me.btnGravar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnGravar.AutoSize = True
+        Me.btnGravar.BackColor = System.Drawing.Color.LightGray
+        Me.btnGravar.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnGravar.FlatAppearance.BorderColor = System.Drawing.SystemColors.HotTrack
+        Me.btnGravar.FlatAppearance.CheckedBackColor = System.Drawing.Color.Gray
+        Me.btnGravar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DarkGray
+        Me.btnGravar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
+        Me.btnGravar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnGravar.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnGravar.ForeColor = System.Drawing.Color.Black
+        Me.btnGravar.Location = New System.Drawing.Point(526, 360)
+        Me.btnGravar.Name = "btnGravar"
+        Me.btnGravar.Size = New System.Drawing.Size(120, 30)
+        Me.btnGravar.TabIndex = 78126
+        Me.btnGravar.Text = "&Processar"
+        Me.btnGravar.UseVisualStyleBackColor = False
+        '
+        'Label2
+        '
+        Me.Label2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 10.0!)
+        Me.Label2.ForeColor = System.Drawing.Color.Navy
+        Me.Label2.Location = New System.Drawing.Point(284, 341)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(46, 19)
+        Me.Label2.TabIndex = 78130
+        Me.Label2.Text = "Senha"
+        '
+        'txtSenha
+        '
+        Me.txtSenha.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.txtSenha.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.txtSenha.ArrowPersonalized = False
+        Me.txtSenha.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Normal
+        Me.txtSenha.BackColor = System.Drawing.SystemColors.Window
+        Me.txtSenha.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.txtSenha.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtSenha.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtSenha.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        Me.txtSenha.FontSize = Solar.Core.SolarTextBox_.MetroTextBoxSize.Big
+        Me.txtSenha.Location = New System.Drawing.Point(288, 362)
+        Me.txtSenha.MEUBloqueiaDigitacao = Solar.Core.SolarTextBox_.BloqueiaDigitacao.Desbloqueado
+        Me.txtSenha.MEUDecimais = 2
+        Me.txtSenha.MEUFocusColor = System.Drawing.Color.Gold
+        Me.txtSenha.MEULostFocusColor = System.Drawing.Color.White
+        Me.txtSenha.MEUObrigatorio = Solar.Core.SolarTextBox_.Obrigatorio.Sim
+        Me.txtSenha.MEUPassaFoco = Solar.Core.SimNao.Nao
+        Me.txtSenha.MEUPercentagem = Solar.Core.SolarTextBox_.SimNao2.Sim
+        Me.txtSenha.MEUTipodeCampo = Solar.Core.SolarTextBox_.TipoCampo.Texto_Sem_Acento
+        Me.txtSenha.Name = "txtSenha"
+        Me.txtSenha.PassaFoco = Me.btnGravar
+        Me.txtSenha.PasswordChar = Global.Microsoft.VisualBasic.ChrW(35)
+        Me.txtSenha.Size = New System.Drawing.Size(225, 27)
+        Me.txtSenha.SizeHeight = 25
+        Me.txtSenha.TabIndex = 78128
+        Me.txtSenha.UF = Nothing
+        Me.txtSenha.WaterMarkColor = System.Drawing.Color.Silver
+        Me.txtSenha.WaterMarkOption = Solar.Core.SolarTextBox_.WaterMarkOP.CustomSemBorda
+        Me.txtSenha.WaterMarkText = ""
+        '
+        'Label1
+        '
+        Me.Label1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 10.0!)
+        Me.Label1.ForeColor = System.Drawing.Color.Navy
+        Me.Label1.Location = New System.Drawing.Point(24, 341)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(56, 19)
+        Me.Label1.TabIndex = 78129
+        Me.Label1.Text = "Usuário"
+        '
+        'txtUsuario
+        '
+        Me.txtUsuario.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.txtUsuario.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.txtUsuario.ArrowPersonalized = False
+        Me.txtUsuario.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Normal
+        Me.txtUsuario.BackColor = System.Drawing.SystemColors.Window
+        Me.txtUsuario.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.txtUsuario.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtUsuario.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtUsuario.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        Me.txtUsuario.FontSize = Solar.Core.SolarTextBox_.MetroTextBoxSize.Big
+        Me.txtUsuario.Location = New System.Drawing.Point(28, 362)
+        Me.txtUsuario.MEUBloqueiaDigitacao = Solar.Core.SolarTextBox_.BloqueiaDigitacao.Desbloqueado
+        Me.txtUsuario.MEUDecimais = 2
+        Me.txtUsuario.MEUFocusColor = System.Drawing.Color.Gold
+        Me.txtUsuario.MEULostFocusColor = System.Drawing.Color.White
+        Me.txtUsuario.MEUObrigatorio = Solar.Core.SolarTextBox_.Obrigatorio.Sim
+        Me.txtUsuario.MEUPassaFoco = Solar.Core.SimNao.Nao
+        Me.txtUsuario.MEUPercentagem = Solar.Core.SolarTextBox_.SimNao2.Sim
+        Me.txtUsuario.MEUTipodeCampo = Solar.Core.SolarTextBox_.TipoCampo.Texto_Sem_Acento
+        Me.txtUsuario.Name = "txtUsuario"
+        Me.txtUsuario.PassaFoco = Me.txtSenha
+        Me.txtUsuario.Size = New System.Drawing.Size(254, 27)
+        Me.txtUsuario.SizeHeight = 25
+        Me.txtUsuario.TabIndex = 78127
+        Me.txtUsuario.UF = Nothing
+        Me.txtUsuario.WaterMarkColor = System.Drawing.Color.Silver
+        Me.txtUsuario.WaterMarkOption = Solar.Core.SolarTextBox_.WaterMarkOP.CustomSemBorda
+        Me.txtUsuario.WaterMarkText = ""
+        '
+        'tm1
+        '
+        '
+        'ShapeContainer1
+        '
+        Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
+        Me.ShapeContainer1.Margin = New System.Windows.Forms.Padding(0)
+        Me.ShapeContainer1.Name = "ShapeContainer1"
+        Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.LineShape1})
+        Me.ShapeContainer1.Size = New System.Drawing.Size(667, 423)
+        Me.ShapeContainer1.TabIndex = 78131
+        Me.ShapeContainer1.TabStop = False
+        '
+        'LineShape1
+        '
+        Me.LineShape1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LineShape1.BorderColor = System.Drawing.SystemColors.AppWorkspace
+        Me.LineShape1.Name = "LineShape1"
+        Me.LineShape1.X1 = 7
+        Me.LineShape1.X2 = 657
+        Me.LineShape1.Y1 = 118
+        Me.LineShape1.Y2 = 118
+        '
+        'lblLeft
+        '
+        Me.lblLeft.BackColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.lblLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.lblLeft.Font = New System.Drawing.Font("Microsoft Sans Serif", 5.25!)
+        Me.lblLeft.Location = New System.Drawing.Point(0, 42)
+        Me.lblLeft.Name = "lblLeft"
+        Me.lblLeft.Size = New System.Drawing.Size(4, 353)
+        Me.lblLeft.TabIndex = 78178
+        '
+        'Label3
+        '
+        Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 5.25!)
+        Me.Label3.Location = New System.Drawing.Point(663, 42)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(4, 353)
+        Me.Label3.TabIndex = 78179
+        '
+        'frmPedidoLiberacao
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(667, 423)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.lblLeft)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtSenha)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtUsuario)
+        Me.Controls.Add(Me.btnGravar)
+        Me.Controls.Add(Me.optPedir)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.txtMotivo)
+        Me.Controls.Add(Me.PictureBox2)
+        Me.Controls.Add(Me.MetroLabel7)
+        Me.Controls.Add(Me.SolarPanel1)
+        Me.Controls.Add(Me.SolarBarraMenu)
+        Me.Controls.Add(Me.optLiberar)
+        Me.Controls.Add(Me.ShapeContainer1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.Name = "frmPedidoLiberacao"
+        Me.Opacity = 0R
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Pedido de Liberação"
+        Me.SolarBarraMenu.ResumeLayout(False)
+        Me.SolarPanel2.ResumeLayout(False)
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SolarPanel1.ResumeLayout(False)
+        Me.SolarPanel1.PerformLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Public WithEvents SolarBarraMenu As Solar.Core.SolarPanel
+    Friend WithEvents NsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents SolarPanel2 As Solar.Core.SolarPanel
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+    Public WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Private WithEvents MetroLabel7 As Solar.Core.SolarLabel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents txtMotivo As Solar.Core.SolarTextBox_
+    Friend WithEvents optPedir As System.Windows.Forms.RadioButton
+    Friend WithEvents optLiberar As System.Windows.Forms.RadioButton
+    Private WithEvents btnGravar As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtSenha As Solar.Core.SolarTextBox_
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtUsuario As Solar.Core.SolarTextBox_
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents tm1 As System.Windows.Forms.Timer
+    Friend WithEvents NsControlButton2 As System.Windows.Forms.Button
+    Friend WithEvents NsControlButton1 As System.Windows.Forms.Button
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents lblLeft As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+End Class

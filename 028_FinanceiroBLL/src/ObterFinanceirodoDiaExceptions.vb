@@ -1,0 +1,15 @@
+''' <summary>
+''' Raised by the register, origin-number and remittance-sequence checks in this layer.
+''' </summary>
+Public Class ObterFinanceirodoDiaExceptions : Inherits Exception
+    Public Sub New()
+    End Sub
+
+    Public Sub New(ByVal message As String)
+        MyBase.New(message)
+    End Sub
+
+    Public Sub New(ByVal message As [String], ByVal inner As Exception)
+        MyBase.New(message, inner)
+    End Sub
+End Class

@@ -1,0 +1,14 @@
+Public Class ObterUltimoIDContasAReceberExceptions
+    Inherits Exception
+    ''' <summary>
+    ''' Without a message, the default Exception message is used.
+    ''' </summary>
+    Public Sub New()
+    End Sub
+    Public Sub New(ByVal message As String)
+        MyBase.New(message)
+    End Sub
+    Public Sub New(ByVal message As String, ByVal inner As Exception)
+        MyBase.New(message, inner)
+    End Sub
+End Class

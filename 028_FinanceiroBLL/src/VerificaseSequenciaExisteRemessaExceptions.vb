@@ -1,0 +1,14 @@
+Public Class VerificaseSequenciaExisteRemessaExceptions
+    Inherits Exception
+    ''' <summary>
+    ''' Same three constructors; the parameterless one keeps the default message.
+    ''' </summary>
+    Public Sub New()
+    End Sub
+    Public Sub New(ByVal message As String)
+        MyBase.New(message)
+    End Sub
+    Public Sub New(ByVal message As String, ByVal inner As Exception)
+        MyBase.New(message, inner)
+    End Sub
+End Class

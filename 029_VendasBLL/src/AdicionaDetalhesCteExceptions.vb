@@ -1,0 +1,19 @@
+''' <summary>
+''' Thrown by AdicionaDetalhesCteBo, both for a False result and for errors.
+''' </summary>
+Public Class AdicionaDetalhesCteExceptions
+    Inherits Exception
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+    Public Sub New(ByVal message As String)
+        MyBase.New(message)
+    End Sub
+
+    Public Sub New(ByVal message As String, ByVal inner As Exception)
+        MyBase.New(message, inner)
+    End Sub
+
+End Class

@@ -1,0 +1,19 @@
+''' <summary>
+''' Exception subtype with no extra members. The constructors only forward to the base class.
+''' </summary>
+Public Class AdicionarDetalhesVendaExceptions
+    Inherits Exception
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+    Public Sub New(ByVal message As String)
+        MyBase.New(message)
+    End Sub
+
+    Public Sub New(ByVal message As String, ByVal inner As Exception)
+        MyBase.New(message, inner)
+    End Sub
+
+End Class

@@ -1,0 +1,19 @@
+''' <summary>
+''' Exception subtype. The message and inner exception go unchanged to the base.
+''' </summary>
+Public Class AlterarItemES_PRODUTOExceptions
+    Inherits Exception
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+    Public Sub New(ByVal message As String)
+        MyBase.New(message)
+    End Sub
+
+    Public Sub New(ByVal message As String, ByVal inner As Exception)
+        MyBase.New(message, inner)
+    End Sub
+
+End Class

@@ -1,0 +1,19 @@
+''' <summary>
+''' Thrown by ExcluirUltimoNumeroUsadoMDFeBo when removing a number fails or returns False.
+''' </summary>
+Public Class ExcluirUltimoNumeroUsadoMDFeExceptions
+    Inherits Exception
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+    Public Sub New(ByVal message As String)
+        MyBase.New(message)
+    End Sub
+
+    Public Sub New(ByVal message As String, ByVal inner As Exception)
+        MyBase.New(message, inner)
+    End Sub
+
+End Class

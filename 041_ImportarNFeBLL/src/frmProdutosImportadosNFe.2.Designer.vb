@@ -1,0 +1,69 @@
+Partial Class frmProdutosImportadosNFe
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+
+    Public WithEvents SolarBarraMenu As Solar.Core.SolarPanel
+    Friend WithEvents NsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents SolarPanel2 As Solar.Core.SolarPanel
+    Friend WithEvents NsControlButton1 As System.Windows.Forms.Button
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblLeft As System.Windows.Forms.Label
+    Friend WithEvents lblRight As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+
+    Friend WithEvents tm1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewImageColumn2 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Public WithEvents txtTotalVProd As Solar.Core.SolarTextBox_
+    Friend WithEvents txtVTotal As Solar.Core.SolarTextBox_
+    Public WithEvents txtvIPIT As Solar.Core.SolarTextBox_
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Public WithEvents txtvBC_IPIT As Solar.Core.SolarTextBox_
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Public WithEvents txtvICMSSTT As Solar.Core.SolarTextBox_
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Public WithEvents txtvBCSTT As Solar.Core.SolarTextBox_
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Public WithEvents txtvICMST As Solar.Core.SolarTextBox_
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Public WithEvents txtvBCT As Solar.Core.SolarTextBox_
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Public WithEvents txtvOutroT As Solar.Core.SolarTextBox_
+    Public WithEvents txtvFreteT As Solar.Core.SolarTextBox_
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Public WithEvents txtvSegT As Solar.Core.SolarTextBox_
+    Public WithEvents txtvDescT As Solar.Core.SolarTextBox_
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents btnParcelamento As System.Windows.Forms.Button
+    Friend WithEvents lblProdutosVenda As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnImportarNFe As System.Windows.Forms.Button
+    Public WithEvents txtCTri As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel9 As Solar.Core.SolarLabel
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Pb As Solar.Core.ProgressbarWithPercentage
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Public WithEvents dgvProdutos As System.Windows.Forms.DataGridView
+    Friend WithEvents lblAlerta As System.Windows.Forms.Label
+    Friend WithEvents chkAlterarQQEmb As System.Windows.Forms.CheckBox
+    Private WithEvents btnProdutos As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmParametro
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tm1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+    Public WithEvents SolarBarraMenu As Solar.Core.SolarPanel
+    Friend WithEvents NsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents SolarPanel2 As Solar.Core.SolarPanel
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents NsGroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents SolarLabel1 As Solar.Core.SolarLabel
+    Friend WithEvents cboPadroes As Solar.Core.SolarComboBox_
+    Private WithEvents btnNPadrao As Solar.Core.SolarUIButtonRodape
+    Public WithEvents txtNpadrao As Solar.Core.SolarTextBox_
+    Private WithEvents btnAtualizaListaPadrao As Solar.Core.SolarUIButtonRodape
+    Private WithEvents btnDesistePadrao As Solar.Core.SolarUIButtonRodape
+    Private WithEvents btnGravaPadrao As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents btnDesistir As Solar.Core.SolarUIButton
+    Friend WithEvents btnImprimir As Solar.Core.SolarUIButton
+    Private WithEvents dtnRemovepadrao As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents lblPadroes As System.Windows.Forms.Label
+    Private WithEvents btnPadraoDefinir As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents NsGroupBox2 As System.Windows.Forms.GroupBox
+    Public WithEvents txtDmatriz As Solar.Core.SolarTextBox_
+    Friend WithEvents SolarLabel2 As Solar.Core.SolarLabel
+    Friend WithEvents NsGroupBox3 As System.Windows.Forms.GroupBox
+    Public WithEvents txtPercent As Solar.Core.SolarTextBox_
+    Public WithEvents txtCConta As Solar.Core.SolarTextBox_
+    Friend WithEvents SolarLabel3 As Solar.Core.SolarLabel
+    Friend WithEvents lblMensagem As System.Windows.Forms.Button
+    Public WithEvents dgModelo As System.Windows.Forms.DataGridView
+    Private WithEvents btnAddModelo As Solar.Core.SolarUIButtonRodape
+    Private WithEvents btOperador As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents lblID_Matriz As System.Windows.Forms.Label
+    Private WithEvents SolarUIButtonRodape1 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents chkMais As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMenos As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIgual As System.Windows.Forms.CheckBox
+    Public WithEvents txtContaRedutora As Solar.Core.SolarTextBox_
+    Friend WithEvents SolarLabel4 As Solar.Core.SolarLabel
+    Friend WithEvents SolarLabel5 As Solar.Core.SolarLabel
+    Friend WithEvents NsGroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents SolarLabel6 As Solar.Core.SolarLabel
+    Friend WithEvents dtFim As Solar.Core.SolarDataPicker_
+    Friend WithEvents dtInicio As Solar.Core.SolarDataPicker_
+End Class

@@ -1,0 +1,2 @@
+Partial Class DsRecibo
+End Class

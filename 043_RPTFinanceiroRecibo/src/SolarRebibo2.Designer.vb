@@ -1,0 +1,67 @@
+Imports System.ComponentModel
+Public Class SolarRebibo2
+	Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "SolarRebibo2.rpt"
+        End Get
+        Set(value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+	Public Overrides Property NewGenerator() As Boolean
+		Get
+			Return true
+		End Get
+		Set(value As Boolean)
+			' Do nothing
+		End Set
+	End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "RPT.Financeiro.Recibo.SolarRebibo2.rpt"
+        End Get
+        Set(value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    <Browsable(False)> <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(0)
+		End Get
+	End Property
+
+	<Browsable(False)> <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(1)
+		End Get
+	End Property
+
+	<Browsable(False)> <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(2)
+		End Get
+	End Property
+
+	<Browsable(False)> <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section4() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(3)
+		End Get
+	End Property
+
+	<Browsable(False)> <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(4)
+		End Get
+	End Property
+
+End Class

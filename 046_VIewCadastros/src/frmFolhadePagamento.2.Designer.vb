@@ -1,0 +1,52 @@
+Partial Class frmFolhadePagamento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblRight As System.Windows.Forms.Label
+    Friend WithEvents lblLeft As System.Windows.Forms.Label
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+    Public WithEvents SolarBarraMenu As Solar.Core.SolarPanel
+    Friend WithEvents NsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents SolarPanel2 As Solar.Core.SolarPanel
+    Friend WithEvents NsControlButton2 As System.Windows.Forms.Button
+    Friend WithEvents NsControlButton1 As System.Windows.Forms.Button
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pnBusca As Solar.Core.SolarPanel
+    Friend WithEvents SolarSeparator1 As Solar.Core.SolarSeparator
+    Friend WithEvents txtCClifor As Solar.Core.SolarTextBox_
+    Friend WithEvents dtFim As Solar.Core.SolarDataPicker_
+    Friend WithEvents dtInicio As Solar.Core.SolarDataPicker_
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents tm1 As System.Windows.Forms.Timer
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtHP As Solar.Core.SolarTextBox_
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtHPPagamento As Solar.Core.SolarTextBox_
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtHPSalario As Solar.Core.SolarTextBox_
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents dtMov As Solar.Core.SolarDataPicker_
+    Friend WithEvents btnGravar As System.Windows.Forms.Button
+    Friend WithEvents dgvFolha As System.Windows.Forms.DataGridView
+    Friend WithEvents lblProdutosVenda As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents txtObsDiversas As Solar.Core.SolarTextBox_
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents btnImprimirConciliacao As System.Windows.Forms.Button
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txt13Salario As Solar.Core.SolarTextBox_
+    Friend WithEvents tm2 As System.Windows.Forms.Timer
+    Friend WithEvents tm3 As System.Windows.Forms.Timer
+    Friend WithEvents optNGerar As System.Windows.Forms.RadioButton
+End Class

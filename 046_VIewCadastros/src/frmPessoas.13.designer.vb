@@ -1,0 +1,66 @@
+Partial Class frmPessoas
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+    Friend WithEvents tabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabRelacao As System.Windows.Forms.TabPage
+    Friend WithEvents tabCadastro As System.Windows.Forms.TabPage
+
+    Private WithEvents btnPesquisar As System.Windows.Forms.Button
+    Private WithEvents btnExcluir As System.Windows.Forms.Button
+    Private WithEvents btnEditar As System.Windows.Forms.Button
+    Private WithEvents btnNovo As System.Windows.Forms.Button
+    Private WithEvents btnLimpar As System.Windows.Forms.Button
+    Friend WithEvents MetroPanel2 As Solar.Core.SolarPanel
+    Friend WithEvents MetroPanel8 As Solar.Core.SolarPanel
+    Private WithEvents txtParametro As Solar.Core.SolarTextBox_
+    Friend WithEvents MetroPanel7 As Solar.Core.SolarPanel
+    Friend WithEvents optCodigo As System.Windows.Forms.RadioButton
+    Friend WithEvents optCelular As System.Windows.Forms.RadioButton
+    Friend WithEvents optFone2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFone1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optIE As System.Windows.Forms.RadioButton
+    Friend WithEvents optRG As System.Windows.Forms.RadioButton
+    Friend WithEvents optCNPJ As System.Windows.Forms.RadioButton
+    Friend WithEvents optCPF As System.Windows.Forms.RadioButton
+    Friend WithEvents optApelido As System.Windows.Forms.RadioButton
+    Friend WithEvents optNome As System.Windows.Forms.RadioButton
+    Friend WithEvents MetroPanel6 As Solar.Core.SolarPanel
+    Friend WithEvents optBloq As System.Windows.Forms.RadioButton
+    Friend WithEvents optAtivos As System.Windows.Forms.RadioButton
+    Friend WithEvents optUso As System.Windows.Forms.RadioButton
+    Friend WithEvents MetroPanel5 As Solar.Core.SolarPanel
+    Friend WithEvents optDesabil As System.Windows.Forms.RadioButton
+    Friend WithEvents optHabil As System.Windows.Forms.RadioButton
+    Friend WithEvents optTodos As System.Windows.Forms.RadioButton
+    Friend WithEvents MetroPanel4 As Solar.Core.SolarPanel
+    Friend WithEvents optFun As System.Windows.Forms.RadioButton
+    Friend WithEvents optFor As System.Windows.Forms.RadioButton
+    Friend WithEvents optCli As System.Windows.Forms.RadioButton
+    Private WithEvents MetroLabel1 As Solar.Core.SolarLabel
+    Private WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblMensagem As System.Windows.Forms.Button
+    Friend WithEvents lstResultado As System.Windows.Forms.ListBox
+    Friend WithEvents tm2 As System.Windows.Forms.Timer
+    Friend WithEvents tm1 As System.Windows.Forms.Timer
+    Friend WithEvents pnCadastros As Solar.Core.SolarPanel
+    Friend WithEvents tabDados As System.Windows.Forms.TabControl
+    Friend WithEvents tabBasica As System.Windows.Forms.TabPage
+    Friend WithEvents tabOutras As System.Windows.Forms.TabPage
+    Private WithEvents MetroLabel17 As Solar.Core.SolarLabel
+    Private WithEvents lblCadastro As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel15 As Solar.Core.SolarLabel
+    Private WithEvents txtFone2x As Solar.Core.SolarTextBox_
+    Private WithEvents txtCXPOstal As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel14 As Solar.Core.SolarLabel
+    Public WithEvents txtNatu As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel13 As Solar.Core.SolarLabel
+    Friend WithEvents dtNasc As Solar.Core.SolarDataPicker_
+    Private WithEvents lblNascCad As Solar.Core.SolarLabel
+    Private WithEvents txtCelular As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel30 As Solar.Core.SolarLabel
+    Private WithEvents txtFone3 As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel26 As Solar.Core.SolarLabel
+End Class

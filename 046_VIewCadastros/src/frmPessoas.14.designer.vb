@@ -1,0 +1,62 @@
+Partial Class frmPessoas
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents txtFone2 As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel12 As Solar.Core.SolarLabel
+    Public WithEvents txtSuframa As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel11 As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel10 As Solar.Core.SolarLabel
+    Friend WithEvents dtDRG As Solar.Core.SolarDataPicker_
+    Private WithEvents lblCCLifor As Solar.Core.SolarLabel
+    Public WithEvents txtxIE As Solar.Core.SolarTextBox_
+    Private WithEvents txtUF2 As Solar.Core.SolarTextBox_
+    Public WithEvents txtRG As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel28 As Solar.Core.SolarLabel
+    Public WithEvents txtxFant As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel41 As Solar.Core.SolarLabel
+    Private WithEvents txtFone As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel29 As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel40 As Solar.Core.SolarLabel
+    Public WithEvents txtIBGE As Solar.Core.SolarTextBox_
+    Private WithEvents txtCEP As Solar.Core.SolarTextBox_
+    Public WithEvents txtxNome As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel7 As Solar.Core.SolarLabel
+    Public WithEvents txtxEnder As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel21 As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel8 As Solar.Core.SolarLabel
+    Public WithEvents txtxBairro As Solar.Core.SolarTextBox_
+    Public WithEvents txtxMun As Solar.Core.SolarTextBox_
+    Public WithEvents txtCPF_CNPJ As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel24 As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel22 As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel23 As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel27 As Solar.Core.SolarLabel
+    Private WithEvents lblCPF_CNPJ As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel9 As Solar.Core.SolarLabel
+    Private WithEvents lblIE_RG As Solar.Core.SolarLabel
+    Private WithEvents picStatus As System.Windows.Forms.PictureBox
+    Friend WithEvents bkgInternet As System.ComponentModel.BackgroundWorker
+    Private WithEvents lblRegistros As Solar.Core.SolarLabel
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents tmControleThread As System.Windows.Forms.Timer
+
+    Private WithEvents SolarLabel1 As Solar.Core.SolarLabel
+    Public WithEvents cboTipoCadastro As Solar.Core.SolarComboBox_
+    Public WithEvents cboTipoPessoa As Solar.Core.SolarComboBox_
+    Private WithEvents SolarLabel2 As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel18 As Solar.Core.SolarLabel
+    Public WithEvents txtcSit As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel16 As Solar.Core.SolarLabel
+    Private WithEvents txtHome As Solar.Core.SolarTextBox_
+    Private WithEvents MetroLabel42 As Solar.Core.SolarLabel
+    Private WithEvents txtEmail As Solar.Core.SolarTextBox_
+    Friend WithEvents NsGroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents optBloqN As System.Windows.Forms.RadioButton
+    Friend WithEvents optBloqS As System.Windows.Forms.RadioButton
+    Friend WithEvents NsGroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents optHabilN As System.Windows.Forms.RadioButton
+    Friend WithEvents optHabilS As System.Windows.Forms.RadioButton
+    Private WithEvents MetroButton4 As Solar.Core.SolarUIButtonRodape
+    Private WithEvents btnNovoCentroDeCustos As Solar.Core.SolarUIButtonRodape
+    Public WithEvents cboCCusto As Solar.Core.SolarComboBox_
+End Class

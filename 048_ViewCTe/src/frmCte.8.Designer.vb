@@ -1,0 +1,53 @@
+Partial Class frmCte
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnInutilizar As System.Windows.Forms.Button
+    Friend WithEvents chkInutilizada As System.Windows.Forms.CheckBox
+    Friend WithEvents NsGroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents txtIEEmit As Solar.Core.SolarTextBox_
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents txtCNpjEmit As Solar.Core.SolarTextBox_
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents txtFantEmit As Solar.Core.SolarTextBox_
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents txtRazaoEmit As Solar.Core.SolarTextBox_
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents txtRNTRC As Solar.Core.SolarTextBox_
+    Private WithEvents picEnderecoCobranca As System.Windows.Forms.PictureBox
+    Public WithEvents txtCRemet As Solar.Core.SolarTextBox_
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Private WithEvents picInfoCoi As System.Windows.Forms.PictureBox
+    Friend WithEvents NsGroupBox3 As System.Windows.Forms.GroupBox
+    Public WithEvents txtCReceb As Solar.Core.SolarTextBox_
+    Private WithEvents PictureBox9 As System.Windows.Forms.PictureBox
+    Private WithEvents SolarUIButtonRodape5 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents txtCExped As Solar.Core.SolarTextBox_
+    Private WithEvents PictureBox8 As System.Windows.Forms.PictureBox
+    Private WithEvents SolarUIButtonRodape4 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents txtCToma As Solar.Core.SolarTextBox_
+    Private WithEvents PictureBox7 As System.Windows.Forms.PictureBox
+    Private WithEvents SolarUIButtonRodape3 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents txtCDest As Solar.Core.SolarTextBox_
+    Private WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Private WithEvents SolarUIButtonRodape1 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents tm2 As System.Windows.Forms.Timer
+    Friend WithEvents NsGroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents txtProdutoP As Solar.Core.SolarTextBox_
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents txtOCC As Solar.Core.SolarTextBox_
+    Friend WithEvents pnOCC As Solar.Core.SolarPanel
+    Friend WithEvents pnPP As Solar.Core.SolarPanel
+    Private WithEvents btnSplit1 As Solar.Core.SolarUIButtonRodape
+    Private WithEvents SolarUIButtonRodape2 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents NsGroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents cbocUnid As Solar.Core.SolarComboBox_
+    Friend WithEvents txtqCarga As Solar.Core.SolarTextBox_
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,59 @@
+Partial Class frmCte
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents cboTpMed As Solar.Core.SolarComboBox_
+    Friend WithEvents gridInfQ As System.Windows.Forms.DataGridView
+    Friend WithEvents txtvCarga As Solar.Core.SolarTextBox_
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents RemoveCarga As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents cUnid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents tpMed As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents qCarga As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents SolarUIButtonRodape6 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents lblInfq As System.Windows.Forms.Label
+    Friend WithEvents txtvTPrest As Solar.Core.SolarTextBox_
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtBase As Solar.Core.SolarTextBox_
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents cboUC As Solar.Core.SolarComboBox_
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents NsGroupBox6 As System.Windows.Forms.GroupBox
+    Public WithEvents txtxObs As Solar.Core.SolarTextBox_
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents cbotpDoc As Solar.Core.SolarComboBox_
+    Friend WithEvents lblInfDoc As System.Windows.Forms.Label
+    Private WithEvents SolarUIButtonRodape7 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents dgDocumentos As System.Windows.Forms.DataGridView
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents txtDocumento As Solar.Core.SolarTextBox_
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents cboTpDocRef As Solar.Core.SolarComboBox_
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents cbotpServCte As Solar.Core.SolarComboBox_
+    Friend WithEvents NsGroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Public WithEvents txtCST As Solar.Core.SolarTextBox_
+    Public WithEvents txtCFOP As Solar.Core.SolarTextBox_
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Public WithEvents txtDOIP As Solar.Core.SolarTextBox_
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Public WithEvents txtpICMSST As Solar.Core.SolarTextBox_
+    Public WithEvents txtvICMSST As Solar.Core.SolarTextBox_
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Public WithEvents txtvBCST As Solar.Core.SolarTextBox_
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Public WithEvents txtvBC As Solar.Core.SolarTextBox_
+    Public WithEvents txtpICMS As Solar.Core.SolarTextBox_
+    Public WithEvents txtvICMS As Solar.Core.SolarTextBox_
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents chkDeletar As System.Windows.Forms.CheckBox
+    Friend WithEvents cbotpCTe As Solar.Core.SolarComboBox_
+    Private WithEvents SolarUIButtonRodape9 As Solar.Core.SolarUIButtonRodape
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmCustosdeProducao
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnOM1 As System.Windows.Forms.Panel
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents pnBack4 As System.Windows.Forms.PictureBox
+    Friend WithEvents pnEscolha5 As System.Windows.Forms.Panel
+    Friend WithEvents p5 As System.Windows.Forms.Panel
+    Friend WithEvents btnST6 As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnST5 As System.Windows.Forms.Panel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents btnST4 As System.Windows.Forms.Panel
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents btnST3 As System.Windows.Forms.Panel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents btnST2 As System.Windows.Forms.Panel
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents btnST1 As System.Windows.Forms.Panel
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents pnBack5 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnST9 As System.Windows.Forms.Panel
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btnST8 As System.Windows.Forms.Panel
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents btnST7 As System.Windows.Forms.Panel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnST10 As System.Windows.Forms.Panel
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents pnOutrasD As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents dtDataOD As Solar.Core.SolarDataPicker_
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalOD As Solar.Core.SolarTextBox2
+    Friend WithEvents txtAreaTotalOD As Solar.Core.SolarTextBox2
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents txtValorOD As Solar.Core.SolarTextBox2
+    Private WithEvents btnGravarOD As System.Windows.Forms.Button
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents dtFimOD As Solar.Core.SolarDataPicker_
+    Friend WithEvents dtInicioOD As Solar.Core.SolarDataPicker_
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents txtDescricaoOD As Solar.Core.SolarTextBox_
+    Friend WithEvents lblMensagem_OD As System.Windows.Forms.Button
+    Public WithEvents dvLancamentosOD As System.Windows.Forms.DataGridView
+    Friend WithEvents txtTotalGeralOD As Solar.Core.SolarTextBox_
+End Class

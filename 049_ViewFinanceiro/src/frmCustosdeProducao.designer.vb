@@ -1,0 +1,52 @@
+Partial Class frmCustosdeProducao
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblRight As System.Windows.Forms.Label
+    Friend WithEvents lblLeft As System.Windows.Forms.Label
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblCodigoCaixa As System.Windows.Forms.Label
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+    Public WithEvents SolarBarraMenu As Solar.Core.SolarPanel
+    Friend WithEvents NsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents SolarPanel2 As Solar.Core.SolarPanel
+    Friend WithEvents NsControlButton2 As System.Windows.Forms.Button
+    Friend WithEvents NsControlButton1 As System.Windows.Forms.Button
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pnLeft1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pnEscolha As System.Windows.Forms.Panel
+    Friend WithEvents pnBack1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pnBase2 As System.Windows.Forms.Panel
+    Friend WithEvents lblBase2 As System.Windows.Forms.Label
+    Friend WithEvents pnBase1 As System.Windows.Forms.Panel
+    Friend WithEvents lblbase1 As System.Windows.Forms.Label
+    Friend WithEvents p1 As System.Windows.Forms.Panel
+    Friend WithEvents pnEscolha2 As System.Windows.Forms.Panel
+    Friend WithEvents p2 As System.Windows.Forms.Panel
+    Friend WithEvents pnBase4 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents pnBase3 As System.Windows.Forms.Panel
+    Friend WithEvents lblb3 As System.Windows.Forms.Label
+    Friend WithEvents pnBack2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pnEscolha3 As System.Windows.Forms.Panel
+    Friend WithEvents pnBack3 As System.Windows.Forms.PictureBox
+    Friend WithEvents p3 As System.Windows.Forms.Panel
+    Friend WithEvents btnOD3 As System.Windows.Forms.Panel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents btnOD2 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnOD1 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnOD6 As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnOD5 As System.Windows.Forms.Panel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents btnOD4 As System.Windows.Forms.Panel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents pnEscolha4 As System.Windows.Forms.Panel
+    Friend WithEvents p4 As System.Windows.Forms.Panel
+    Friend WithEvents btnOM3 As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents btnOM2 As System.Windows.Forms.Panel
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class meupinto
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents cboSutuacao As Solar.Core.SolarComboBox_
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Private WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents dtFim As Solar.Core.SolarDataPicker_
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents CHKTORNARPADRAO As System.Windows.Forms.CheckBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dtInicio As Solar.Core.SolarDataPicker_
+    Friend WithEvents dtBase As Solar.Core.SolarDataPicker_
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Private WithEvents btnLimpar As System.Windows.Forms.Button
+    Private WithEvents btnEditar As System.Windows.Forms.Button
+    Private WithEvents btnNovo As System.Windows.Forms.Button
+    Private WithEvents btnPesquisar As System.Windows.Forms.Button
+    Private WithEvents btnExcluir As System.Windows.Forms.Button
+    Friend WithEvents SolarPanel4 As System.Windows.Forms.Panel
+    Public WithEvents cboTipo2 As Solar.Core.SolarComboBox_
+    Private WithEvents SolarUIButtonRodape2 As Solar.Core.SolarUIButtonRodape
+    Private WithEvents SolarLabel1 As Solar.Core.SolarLabel
+    Public WithEvents txtCClifor As Solar.Core.SolarTextBox_
+    Public WithEvents txtCConta As Solar.Core.SolarTextBox_
+    Public WithEvents cboCCusto As Solar.Core.SolarComboBox_
+    Private WithEvents SolarLabel3 As Solar.Core.SolarLabel
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Private WithEvents SolarUIButtonRodape1 As Solar.Core.SolarUIButtonRodape
+    Private WithEvents btnLiparBase As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents txtDocumento As Solar.Core.SolarTextBox2
+    Friend WithEvents dtVenc As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtValor As Solar.Core.SolarTextBox2
+    Public WithEvents txtObs As Solar.Core.SolarTextBox_
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btnDatas As Solar.Core.SolarUIButton
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer4 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape7 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Public WithEvents SolarComboBox_1 As Solar.Core.SolarComboBox_
+    Friend WithEvents txtJuros As Solar.Core.SolarTextBox_
+    Friend WithEvents lblMa As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents lblMensagem As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,57 @@
+Partial Class minhasuperrola
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Public WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents tm1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Public WithEvents cboFiltrarTipo As Solar.Core.SolarComboBox_
+    Friend WithEvents txtParametro As Solar.Core.SolarTextBox_
+    Friend WithEvents SolarTextBox1 As Solar.Core.SolarTextBox_
+    Friend WithEvents txtExceto As Solar.Core.SolarTextBox_
+    Public WithEvents cboTipo2 As Solar.Core.SolarComboBox_
+    Private WithEvents SolarLabel1 As Solar.Core.SolarLabel
+    Public WithEvents txtCClifor As Solar.Core.SolarTextBox_
+    Public WithEvents txtCConta As Solar.Core.SolarTextBox_
+    Public WithEvents cboCCusto As Solar.Core.SolarComboBox_
+    Private WithEvents SolarLabel3 As Solar.Core.SolarLabel
+    Friend WithEvents BackgroundWorker2 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Timer4 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
+    Private WithEvents btnCadastroRapido As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents Timer5 As System.Windows.Forms.Timer
+    Friend WithEvents Timer6 As System.Windows.Forms.Timer
+    Public WithEvents Timer7 As System.Windows.Forms.Timer
+    Private WithEvents btnPesquisar As System.Windows.Forms.Button
+    Private WithEvents PictureBox7 As System.Windows.Forms.PictureBox
+    Private WithEvents btnEditar As System.Windows.Forms.Button
+    Friend WithEvents NsControlButton1 As System.Windows.Forms.Button
+    Private WithEvents btnNovo As System.Windows.Forms.Button
+    Private WithEvents btnExcluir As System.Windows.Forms.Button
+    Friend WithEvents SolarPanel4 As System.Windows.Forms.Panel
+    Private WithEvents SolarUIButtonRodape2 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Private WithEvents SolarUIButtonRodape1 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents txtDocumento As Solar.Core.SolarTextBox2
+    Friend WithEvents dtVenc As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtValor As Solar.Core.SolarTextBox2
+    Public WithEvents txtObs As Solar.Core.SolarTextBox_
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btnDatas As Solar.Core.SolarUIButton
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer4 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape7 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Public WithEvents cboFiltrar As Solar.Core.SolarComboBox_
+    Private WithEvents btnLimpar As System.Windows.Forms.Button
+    Public WithEvents cboTipo As Solar.Core.SolarComboBox_
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents NsControlButton2 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmConverte
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents SolarBarraMenu As Solar.Core.SolarPanel
+    Friend WithEvents NsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents SolarPanel2 As Solar.Core.SolarPanel
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+    Friend WithEvents tm1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents NsGroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents cbotipo As Solar.Core.SolarComboBox_
+    Public WithEvents cboSituacao As Solar.Core.SolarComboBox_
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dtFim As Solar.Core.SolarDataPicker_
+    Friend WithEvents dtInicio As Solar.Core.SolarDataPicker_
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtParametro As Solar.Core.SolarTextBox_
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents SolarTextBox1 As Solar.Core.SolarTextBox_
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents dvDocumentos As System.Windows.Forms.DataGridView
+    Friend WithEvents lblResult As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents lblMensagem As System.Windows.Forms.Button
+    Friend WithEvents lblMensagemProdutos As System.Windows.Forms.Button
+    Private WithEvents piCheck As PictureBox
+    Friend WithEvents Label29 As Label
+    Public WithEvents txtTotal As Solar.Core.SolarTextBox_
+    Friend WithEvents Label7 As Label
+    Public WithEvents txtTotalSel As Solar.Core.SolarTextBox_
+    Friend WithEvents DataGridViewImageColumn2 As DataGridViewImageColumn
+    Friend WithEvents DataGridViewImageColumn3 As DataGridViewImageColumn
+    Friend WithEvents lblSelecionados As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents vTotProd As Solar.Core.SolarTextBox_
+    Friend WithEvents ChromeCheckbox1 As CheckBox
+    Private WithEvents btnGravar As Button
+    Friend WithEvents lblResultProdutos As Label
+    Public WithEvents dgvProdutos As DataGridView
+    Private WithEvents Button1 As Button
+    Private WithEvents txtFisico_ As Solar.Core.SolarTextBox_
+    Private WithEvents txtFiscal_ As Solar.Core.SolarTextBox_
+    Friend WithEvents CProd As DataGridViewTextBoxColumn
+    Friend WithEvents Ref As DataGridViewTextBoxColumn
+    Friend WithEvents NProd As DataGridViewTextBoxColumn
+    Friend WithEvents UN As DataGridViewTextBoxColumn
+    Friend WithEvents qCOM As DataGridViewTextBoxColumn
+    Friend WithEvents Baixar As DataGridViewTextBoxColumn
+    Friend WithEvents Retirado As DataGridViewTextBoxColumn
+    Friend WithEvents Saldo As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmNFSe
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblResult As System.Windows.Forms.Label
+    Friend WithEvents Tm2 As System.Windows.Forms.Timer
+    Friend WithEvents ngGroupCOI As System.Windows.Forms.GroupBox
+    Private WithEvents SolarUIButtonRodape1 As Solar.Core.SolarUIButtonRodape
+    Public WithEvents cboCOi As Solar.Core.SolarTextBox_
+    Private WithEvents picInfoCoi As System.Windows.Forms.PictureBox
+    Friend WithEvents nsGroupPessoa As System.Windows.Forms.GroupBox
+    Private WithEvents SolarUIButtonRodape2 As Solar.Core.SolarUIButtonRodape
+    Private WithEvents picStatus As System.Windows.Forms.PictureBox
+    Private WithEvents picFaturarAcima As System.Windows.Forms.PictureBox
+    Private WithEvents picVIp As System.Windows.Forms.PictureBox
+    Private WithEvents picObsdoCliente As System.Windows.Forms.PictureBox
+    Private WithEvents picFazendaCliente As System.Windows.Forms.PictureBox
+    Private WithEvents picEnderecoCobranca As System.Windows.Forms.PictureBox
+    Public WithEvents txtCClifor As Solar.Core.SolarTextBox_
+    Friend WithEvents dgvProdutos As System.Windows.Forms.DataGridView
+    Friend WithEvents KachClazz1 As System.Windows.Forms.Label
+    Public WithEvents cboCCusto As Solar.Core.SolarComboBox_
+    Private WithEvents SolarLabel3 As Solar.Core.SolarLabel
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Public WithEvents txtCVend As Solar.Core.SolarTextBox_
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents dtEmissao As Solar.Core.SolarDataPicker_
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents txtCProd As Solar.Core.SolarTextBox_
+    Private WithEvents SolarUIButtonRodape3 As Solar.Core.SolarUIButtonRodape
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents txtNProd As Solar.Core.SolarTextBox_
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents txtValor As Solar.Core.SolarTextBox_
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents txtQuant As Solar.Core.SolarTextBox_
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents txtvDesc As Solar.Core.SolarTextBox_
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents txtVTotProd As Solar.Core.SolarTextBox_
+    Friend WithEvents txtVTotal As Solar.Core.SolarTextBox_
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents txtValorInss As Solar.Core.SolarTextBox_
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents txtValorCofins As Solar.Core.SolarTextBox_
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents txtValorPis As Solar.Core.SolarTextBox_
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents txtDeducoes As Solar.Core.SolarTextBox_
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmNotaRererenciada
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents SolarBarraMenu As Solar.Core.SolarPanel
+    Friend WithEvents NsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents SolarPanel2 As Solar.Core.SolarPanel
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+    Friend WithEvents NsGroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ChromeRadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents ChromeRadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents SolarPanel3 As Solar.Core.SolarPanel
+    Private WithEvents PictureBox2 As PictureBox
+    Friend WithEvents optNCli As RadioButton
+    Friend WithEvents optDoc As RadioButton
+    Friend WithEvents dtFim As Solar.Core.SolarDataPicker_
+    Friend WithEvents dtInicio As Solar.Core.SolarDataPicker_
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents txtParametro As Solar.Core.SolarTextBox_
+    Friend WithEvents SolarSeparator2 As Solar.Core.SolarSeparator
+    Friend WithEvents tm1 As Timer
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents gridNF As DataGridView
+    Friend WithEvents KachClazz1 As Label
+    Friend WithEvents KachClazz2 As Label
+    Friend WithEvents KachClazz3 As Label
+    Private WithEvents MetroLabel7 As Solar.Core.SolarLabel
+    Private WithEvents MetroLabel10 As Solar.Core.SolarLabel
+    Public WithEvents cbomod As Solar.Core.SolarComboBox_
+    Public WithEvents txtNFref As Solar.Core.SolarTextBox_
+    Private WithEvents SolarLabel1 As Solar.Core.SolarLabel
+    Private WithEvents SolarLabel2 As Solar.Core.SolarLabel
+    Public WithEvents txtnNF As Solar.Core.SolarTextBox_
+    Private WithEvents SolarLabel3 As Solar.Core.SolarLabel
+    Public WithEvents txtCNPJ As Solar.Core.SolarTextBox_
+    Private WithEvents SolarLabel4 As Solar.Core.SolarLabel
+    Public WithEvents txtcUF As Solar.Core.SolarTextBox_
+    Public WithEvents cboUF As Solar.Core.SolarComboBox_
+    Private WithEvents SolarLabel5 As Solar.Core.SolarLabel
+    Public WithEvents txtserie As Solar.Core.SolarTextBox_
+    Friend WithEvents SolarDataPicker1 As Solar.Core.SolarDataPicker_
+    Private WithEvents SolarLabel6 As Solar.Core.SolarLabel
+    Public WithEvents txtAAMM As Solar.Core.SolarTextBox_
+    Private WithEvents btIncluir As Button
+    Private WithEvents btnGravar As Button
+    Friend WithEvents lblMensagem1 As Button
+    Friend WithEvents lblMensagem2 As Button
+    Private WithEvents SolarLabel7 As Solar.Core.SolarLabel
+    Public WithEvents CboFinalidade As Solar.Core.SolarComboBox_
+    Public WithEvents dgvProdutos As DataGridView
+    Friend WithEvents KachClazz4 As Label
+    Friend WithEvents vTotProd As Solar.Core.SolarTextBox_
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmPontoDeVendas
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblLeft As Label
+    Friend WithEvents lblRight As Label
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblCodigoPDV As Label
+    Friend WithEvents lblCodigoCaixa As Label
+    Friend WithEvents lblUsuario As Label
+    Friend WithEvents lblTipoEmissao As Label
+    Friend WithEvents lblAmbiente As Label
+    Public WithEvents PictureBox2 As PictureBox
+    Friend WithEvents NsLabel1 As Label
+    Friend WithEvents SolarPanel2 As Solar.Core.SolarPanel
+    Friend WithEvents NsControlButton2 As Button
+    Friend WithEvents NsControlButton1 As Button
+    Public WithEvents PictureBox1 As PictureBox
+    Friend WithEvents txtDoc As Label
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents lblNProd As Label
+    Private WithEvents picBusca As PictureBox
+    Private WithEvents PictureBox3 As PictureBox
+    Friend WithEvents btnLimpar As Solar.Core.SolarUIButton
+    Friend WithEvents txtBuscaProdutos As Solar.Core.AutoCompleteTextBoxSample.AutoCompleteTextbox
+    Private WithEvents picImgProduto As PictureBox
+    Friend WithEvents btnCancelarItem As Solar.Core.SolarUIButton
+    Friend WithEvents btnPesquisar As Solar.Core.SolarUIButton
+    Friend WithEvents SolarUIButton1 As Solar.Core.SolarUIButton
+    Friend WithEvents btnReceber As Solar.Core.SolarUIButton
+    Friend WithEvents lblProdutosVenda As Button
+    Friend WithEvents dgvProdutos As DataGridView
+    Friend WithEvents Label1 As Label
+    Friend WithEvents txtSubTotal As TextBox
+    Friend WithEvents txtVDesc As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtVOutro As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtVTotal As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label13 As Label
+End Class

@@ -1,0 +1,759 @@
+Partial Class frmMDFe
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponentPart4()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMDFe))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Label23.AutoSize = True
+        Label23.Font = New System.Drawing.Font("Segoe UI Semibold", 8.25!)
+        Label23.ForeColor = System.Drawing.Color.Navy
+        Label23.Location = New System.Drawing.Point(81, 98)
+        Label23.Name = "Label23"
+        Label23.Size = New System.Drawing.Size(132, 13)
+        Label23.TabIndex = 78176
+        Label23.Text = "Responsável pelo Seguo"
+        cborespSeg.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        cborespSeg.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        cborespSeg.ArrowPersonalized = False
+        cborespSeg.ArrowStyle = Solar.Core.SolarComboBox_.enumArrowStyle.Triangle
+        cborespSeg.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        cborespSeg.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        cborespSeg.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        cborespSeg.FontSize = Solar.Core.SolarComboBox_.MetroTextBoxSize.Medium
+        cborespSeg.FormattingEnabled = True
+        cborespSeg.HighlightColor = System.Drawing.SystemColors.ActiveCaption
+        cborespSeg.Items.AddRange(New Object() {"", "1-Emitente do MDF-e", "2-Responsável pela Contratação"})
+        cborespSeg.Location = New System.Drawing.Point(84, 114)
+        cborespSeg.MEUBloqueiaDigitacao = Solar.Core.SolarComboBox_.BloqueiaDigitacao.Sim
+        cborespSeg.MEUFocusColor = System.Drawing.Color.Gold
+        cborespSeg.MEULostFocusColor = System.Drawing.Color.White
+        cborespSeg.MEUPassaFoco = Solar.Core.SimNao.Não
+        cborespSeg.MEUWatermark = "Opcional"
+        cborespSeg.Name = "cborespSeg"
+        cborespSeg.PassaFoco = cboTpCarroceria
+        cborespSeg.Size = New System.Drawing.Size(293, 28)
+        cborespSeg.SizeHeight = 27
+        cborespSeg.TabIndex = 78175
+        ToolTip1.SetToolTip(cborespSeg, "Tipo do Rodado")
+        cborespSeg.WaterMarkColor = System.Drawing.Color.Silver
+        cborespSeg.WaterMarkOption = Solar.Core.SolarComboBox_.WaterMarkOP.Text_1
+        cborespSeg.WaterMarkText = "Opcional"
+        Label21.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Label21.AutoSize = True
+        Label21.Font = New System.Drawing.Font("Segoe UI Semibold", 8.25!)
+        Label21.ForeColor = System.Drawing.Color.Navy
+        Label21.Location = New System.Drawing.Point(7, 38)
+        Label21.Name = "Label21"
+        Label21.Size = New System.Drawing.Size(108, 13)
+        Label21.TabIndex = 78167
+        Label21.Text = "Dados do Condutor"
+        Label22.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Label22.AutoSize = True
+        Label22.Font = New System.Drawing.Font("Segoe UI Semibold", 8.25!)
+        Label22.ForeColor = System.Drawing.Color.Navy
+        Label22.Location = New System.Drawing.Point(350, 38)
+        Label22.Name = "Label22"
+        Label22.Size = New System.Drawing.Size(135, 13)
+        Label22.TabIndex = 78172
+        Label22.Text = "CPF/CNPJ do Contratante"
+        SolarUIButtonRodape2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        SolarUIButtonRodape2.AutoSize = True
+        SolarUIButtonRodape2.BackColor = System.Drawing.Color.LightGray
+        SolarUIButtonRodape2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        SolarUIButtonRodape2.Cursor = System.Windows.Forms.Cursors.Hand
+        SolarUIButtonRodape2.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(218, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(44, Byte), Integer))
+        SolarUIButtonRodape2.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
+        SolarUIButtonRodape2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        SolarUIButtonRodape2.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        SolarUIButtonRodape2.ForeColor = System.Drawing.Color.Black
+        SolarUIButtonRodape2.Image = My.Resources.Resources.add_to_queue_button_16
+        SolarUIButtonRodape2.Location = New System.Drawing.Point(278, 26)
+        SolarUIButtonRodape2.Name = "SolarUIButtonRodape2"
+        SolarUIButtonRodape2.Size = New System.Drawing.Size(24, 27)
+        SolarUIButtonRodape2.TabIndex = 78170
+        ToolTip1.SetToolTip(SolarUIButtonRodape2, "Novo Cadastro")
+        SolarUIButtonRodape2.UseVisualStyleBackColor = False
+        ShapeContainer2.Location = New System.Drawing.Point(0, 0)
+        ShapeContainer2.Margin = New System.Windows.Forms.Padding(0)
+        ShapeContainer2.Name = "ShapeContainer2"
+        ShapeContainer2.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {LineShape5, LineShape2})
+        ShapeContainer2.Size = New System.Drawing.Size(552, 210)
+        ShapeContainer2.TabIndex = 78184
+        ShapeContainer2.TabStop = False
+        NsLabel7.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        NsLabel7.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Bold)
+        NsLabel7.ForeColor = System.Drawing.Color.Navy
+        NsLabel7.Location = New System.Drawing.Point(10, 11)
+        NsLabel7.Name = "NsLabel7"
+        NsLabel7.Size = New System.Drawing.Size(219, 26)
+        NsLabel7.TabIndex = 78168
+        NsLabel7.Text = "*Condutor e Contratante "
+        NsLabel8.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        NsLabel8.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Bold)
+        NsLabel8.ForeColor = System.Drawing.Color.Navy
+        NsLabel8.Location = New System.Drawing.Point(10, 88)
+        NsLabel8.Name = "NsLabel8"
+        NsLabel8.Size = New System.Drawing.Size(219, 26)
+        NsLabel8.TabIndex = 78174
+        NsLabel8.Text = "*Seguro"
+        SplitContainer1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        SplitContainer1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        SplitContainer1.FixedPanel = System.Windows.Forms.FixedPanel.Panel1
+        SplitContainer1.Location = New System.Drawing.Point(4, 101)
+        SplitContainer1.Name = "SplitContainer1"
+        SplitContainer1.Panel1.Controls.Add(Label37)
+        SplitContainer1.Panel1.Controls.Add(lblMensagemC)
+        SplitContainer1.Panel1.Controls.Add(txtCEPCarrega)
+        SplitContainer1.Panel1.Controls.Add(btnAddMC)
+        SplitContainer1.Panel1.Controls.Add(txtxMunIni)
+        SplitContainer1.Panel1.Controls.Add(cboUFIni)
+        SplitContainer1.Panel1.Controls.Add(gridMCarrega)
+        SplitContainer1.Panel1.Controls.Add(ShapeContainer5)
+        SplitContainer1.Panel1.Controls.Add(NsLabel2)
+        SplitContainer1.Panel2.Controls.Add(txtCEPDescarrega)
+        SplitContainer1.Panel2.Controls.Add(lblMensagemD)
+        SplitContainer1.Panel2.Controls.Add(txtDocumentoDescarrega)
+        SplitContainer1.Panel2.Controls.Add(btnAddMD)
+        SplitContainer1.Panel2.Controls.Add(txtxMuniDesc)
+        SplitContainer1.Panel2.Controls.Add(cboUFDesc)
+        SplitContainer1.Panel2.Controls.Add(gridMDescarrega)
+        SplitContainer1.Panel2.Controls.Add(ShapeContainer1)
+        SplitContainer1.Panel2.Controls.Add(NsLabel3)
+        SplitContainer1.Panel2.Controls.Add(NsLabel4)
+        SplitContainer1.Size = New System.Drawing.Size(1208, 203)
+        SplitContainer1.SplitterDistance = 539
+        SplitContainer1.TabIndex = 5
+        Label37.AutoSize = True
+        Label37.Font = New System.Drawing.Font("Segoe UI Semibold", 8.25!)
+        Label37.ForeColor = System.Drawing.Color.Navy
+        Label37.Location = New System.Drawing.Point(4, 178)
+        Label37.Name = "Label37"
+        Label37.Size = New System.Drawing.Size(85, 13)
+        Label37.TabIndex = 78168
+        Label37.Text = "Informe o CEP :"
+        ToolTip1.SetToolTip(Label37, "Informe o CEP rerefente ao município de carregamento.")
+        lblMensagemC.BackColor = System.Drawing.Color.White
+        lblMensagemC.FlatAppearance.BorderColor = System.Drawing.Color.White
+        lblMensagemC.FlatAppearance.BorderSize = 0
+        lblMensagemC.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
+        lblMensagemC.FlatAppearance.MouseOverBackColor = System.Drawing.Color.White
+        lblMensagemC.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        lblMensagemC.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        lblMensagemC.ForeColor = System.Drawing.Color.Gray
+        lblMensagemC.Image = CType(resources.GetObject("lblMensagemC.Image"), System.Drawing.Image)
+        lblMensagemC.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        lblMensagemC.Location = New System.Drawing.Point(19, 79)
+        lblMensagemC.Name = "lblMensagemC"
+        lblMensagemC.Size = New System.Drawing.Size(482, 77)
+        lblMensagemC.TabIndex = 78129
+        lblMensagemC.Text = "Não foi encontrado nenhum registro!"
+        lblMensagemC.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        lblMensagemC.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        lblMensagemC.UseVisualStyleBackColor = False
+        lblMensagemC.Visible = False
+        txtCEPCarrega.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        txtCEPCarrega.ArrowPersonalized = False
+        txtCEPCarrega.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Triangle
+        txtCEPCarrega.BackColor = System.Drawing.SystemColors.Info
+        txtCEPCarrega.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        txtCEPCarrega.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        txtCEPCarrega.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        txtCEPCarrega.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        txtCEPCarrega.FontSize = Solar.Core.SolarTextBox_.MetroTextBoxSize.Regular
+        txtCEPCarrega.Location = New System.Drawing.Point(92, 171)
+        txtCEPCarrega.MaxLength = 11
+        txtCEPCarrega.MEUBloqueiaDigitacao = Solar.Core.SolarTextBox_.BloqueiaDigitacao.Sim
+        txtCEPCarrega.MEUDecimais = 2
+        txtCEPCarrega.MEUFocusColor = System.Drawing.Color.Gold
+        txtCEPCarrega.MEULostFocusColor = System.Drawing.Color.White
+        txtCEPCarrega.MEUObrigatorio = Solar.Core.SolarTextBox_.Obrigatorio.Sim
+        txtCEPCarrega.MEUPassaFoco = Solar.Core.SimNao.Não
+        txtCEPCarrega.MEUPercentagem = Solar.Core.SolarTextBox_.SimNao2.Não
+        txtCEPCarrega.MEUTipodeCampo = Solar.Core.SolarTextBox_.TipoCampo.Numerico_Inteiro
+        txtCEPCarrega.Name = "txtCEPCarrega"
+        txtCEPCarrega.PassaFoco = txtcInt
+        txtCEPCarrega.Size = New System.Drawing.Size(154, 27)
+        txtCEPCarrega.SizeHeight = 25
+        txtCEPCarrega.TabIndex = 78130
+        txtCEPCarrega.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        ToolTip1.SetToolTip(txtCEPCarrega, "informar o RENAVAM do veículo.")
+        txtCEPCarrega.UF = Nothing
+        txtCEPCarrega.WaterMarkColor = System.Drawing.Color.Silver
+        txtCEPCarrega.WaterMarkOption = Solar.Core.SolarTextBox_.WaterMarkOP.Text_1
+        txtCEPCarrega.WaterMarkText = "CEP CARREGAMENTO"
+        btnAddMC.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        btnAddMC.AutoSize = True
+        btnAddMC.BackColor = System.Drawing.Color.LightGray
+        btnAddMC.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        btnAddMC.Cursor = System.Windows.Forms.Cursors.Hand
+        btnAddMC.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(218, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(44, Byte), Integer))
+        btnAddMC.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
+        btnAddMC.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        btnAddMC.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        btnAddMC.ForeColor = System.Drawing.Color.Black
+        btnAddMC.Image = My.Resources.Resources.add_to_queue_button_16
+        btnAddMC.Location = New System.Drawing.Point(507, 8)
+        btnAddMC.Name = "btnAddMC"
+        btnAddMC.Size = New System.Drawing.Size(25, 25)
+        btnAddMC.TabIndex = 3
+        btnAddMC.UseVisualStyleBackColor = False
+        txtxMunIni.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        txtxMunIni.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        txtxMunIni.ArrowPersonalized = False
+        txtxMunIni.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Triangle
+        txtxMunIni.BackColor = System.Drawing.SystemColors.Window
+        txtxMunIni.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        txtxMunIni.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        txtxMunIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        txtxMunIni.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        txtxMunIni.FontSize = Solar.Core.SolarTextBox_.MetroTextBoxSize.Regular
+        txtxMunIni.Location = New System.Drawing.Point(275, 8)
+        txtxMunIni.MaxLength = 150
+        txtxMunIni.MEUBloqueiaDigitacao = Solar.Core.SolarTextBox_.BloqueiaDigitacao.Sim
+        txtxMunIni.MEUDecimais = 2
+        txtxMunIni.MEUFocusColor = System.Drawing.Color.Gold
+        txtxMunIni.MEULostFocusColor = System.Drawing.Color.White
+        txtxMunIni.MEUObrigatorio = Solar.Core.SolarTextBox_.Obrigatorio.Sim
+        txtxMunIni.MEUPassaFoco = Solar.Core.SimNao.Não
+        txtxMunIni.MEUPercentagem = Solar.Core.SolarTextBox_.SimNao2.Não
+        txtxMunIni.MEUTipodeCampo = Solar.Core.SolarTextBox_.TipoCampo.Municipio
+        txtxMunIni.Name = "txtxMunIni"
+        txtxMunIni.PassaFoco = btnAddMC
+        txtxMunIni.Size = New System.Drawing.Size(226, 27)
+        txtxMunIni.SizeHeight = 25
+        txtxMunIni.TabIndex = 1
+        txtxMunIni.UF = Nothing
+        txtxMunIni.WaterMarkColor = System.Drawing.Color.FromArgb(CType(CType(109, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(109, Byte), Integer))
+        txtxMunIni.WaterMarkOption = Solar.Core.SolarTextBox_.WaterMarkOP.Text_1
+        txtxMunIni.WaterMarkText = "Digite o Nome do Município"
+        cboUFIni.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        cboUFIni.ArrowPersonalized = False
+        cboUFIni.ArrowStyle = Solar.Core.SolarComboBox_.enumArrowStyle.Triangle
+        cboUFIni.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        cboUFIni.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        cboUFIni.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        cboUFIni.FontSize = Solar.Core.SolarComboBox_.MetroTextBoxSize.Medium
+        cboUFIni.FormattingEnabled = True
+        cboUFIni.HighlightColor = System.Drawing.SystemColors.ActiveCaption
+        cboUFIni.Items.AddRange(New Object() {"AC", "AL", "AM", "AP", "BA", "CE", "DF", "ES", "GO", "MA", "MG", "MS", "MT", "PA", "PB", "PE", "PI", "PR", "RJ", "RN", "RO", "RR", "RS", "SC", "SE", "SP", "TO"})
+        cboUFIni.Location = New System.Drawing.Point(213, 8)
+        cboUFIni.MEUBloqueiaDigitacao = Solar.Core.SolarComboBox_.BloqueiaDigitacao.Sim
+        cboUFIni.MEUFocusColor = System.Drawing.Color.Gold
+        cboUFIni.MEULostFocusColor = System.Drawing.Color.White
+        cboUFIni.MEUPassaFoco = Solar.Core.SimNao.Não
+        cboUFIni.MEUWatermark = "Opcional"
+        cboUFIni.Name = "cboUFIni"
+        cboUFIni.PassaFoco = txtxMunIni
+        cboUFIni.Size = New System.Drawing.Size(56, 28)
+        cboUFIni.SizeHeight = 27
+        cboUFIni.TabIndex = 0
+        cboUFIni.WaterMarkColor = System.Drawing.Color.Silver
+        cboUFIni.WaterMarkOption = Solar.Core.SolarComboBox_.WaterMarkOP.Text_1
+        cboUFIni.WaterMarkText = "Opcional"
+        gridMCarrega.AllowUserToAddRows = False
+        gridMCarrega.AllowUserToDeleteRows = False
+        gridMCarrega.AllowUserToResizeRows = False
+        gridMCarrega.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        gridMCarrega.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        gridMCarrega.BackgroundColor = System.Drawing.Color.White
+        gridMCarrega.BorderStyle = System.Windows.Forms.BorderStyle.None
+        gridMCarrega.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.SteelBlue
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.White
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.MenuHighlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        gridMCarrega.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        gridMCarrega.ColumnHeadersHeight = 31
+        gridMCarrega.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {RemoveCarrega, addMunCarrega, cMunCarrega, xMunCarrega, UfCargaColumn})
+        gridMCarrega.Cursor = System.Windows.Forms.Cursors.Hand
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        gridMCarrega.DefaultCellStyle = DataGridViewCellStyle2
+        gridMCarrega.EnableHeadersVisualStyles = False
+        gridMCarrega.GridColor = System.Drawing.Color.White
+        gridMCarrega.Location = New System.Drawing.Point(5, 38)
+        gridMCarrega.MultiSelect = False
+        gridMCarrega.Name = "gridMCarrega"
+        gridMCarrega.ReadOnly = True
+        gridMCarrega.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.Color.White
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.MenuHighlight
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        gridMCarrega.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
+        gridMCarrega.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        gridMCarrega.Size = New System.Drawing.Size(527, 132)
+        gridMCarrega.TabIndex = 78128
+        ToolTip1.SetToolTip(gridMCarrega, "De Duplo Clique na Linha para carregar o Documento.")
+        RemoveCarrega.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        RemoveCarrega.DataPropertyName = "RemoveCarrega"
+        RemoveCarrega.HeaderText = "#"
+        RemoveCarrega.Name = "RemoveCarrega"
+        RemoveCarrega.ReadOnly = True
+        RemoveCarrega.Width = 22
+        addMunCarrega.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        addMunCarrega.DataPropertyName = "addMunCarrega"
+        addMunCarrega.HeaderText = "#"
+        addMunCarrega.Image = My.Resources.Resources.add_to_queue_button_16
+        addMunCarrega.Name = "addMunCarrega"
+        addMunCarrega.ReadOnly = True
+        addMunCarrega.Visible = False
+        addMunCarrega.Width = 22
+        cMunCarrega.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        cMunCarrega.DataPropertyName = "cMunCarrega"
+        cMunCarrega.HeaderText = "Código"
+        cMunCarrega.Name = "cMunCarrega"
+        cMunCarrega.ReadOnly = True
+        cMunCarrega.Visible = False
+        xMunCarrega.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        xMunCarrega.DataPropertyName = "xMunCarrega"
+        xMunCarrega.HeaderText = "Município"
+        xMunCarrega.Name = "xMunCarrega"
+        xMunCarrega.ReadOnly = True
+        UfCargaColumn.DataPropertyName = "UFI"
+        UfCargaColumn.HeaderText = "UFc"
+        UfCargaColumn.Name = "UFI"
+        UfCargaColumn.ReadOnly = True
+        UfCargaColumn.Visible = False
+        UfCargaColumn.Width = 58
+        ShapeContainer5.Location = New System.Drawing.Point(0, 0)
+        ShapeContainer5.Margin = New System.Windows.Forms.Padding(0)
+        ShapeContainer5.Name = "ShapeContainer5"
+        ShapeContainer5.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {LineShape6})
+        ShapeContainer5.Size = New System.Drawing.Size(537, 201)
+        ShapeContainer5.TabIndex = 78129
+        ShapeContainer5.TabStop = False
+        NsLabel2.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Bold)
+        NsLabel2.ForeColor = System.Drawing.Color.Navy
+        NsLabel2.Location = New System.Drawing.Point(4, 6)
+        NsLabel2.Name = "NsLabel2"
+        NsLabel2.Size = New System.Drawing.Size(219, 26)
+        NsLabel2.TabIndex = 0
+        NsLabel2.Text = "Município de Carregamento"
+        txtCEPDescarrega.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        txtCEPDescarrega.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        txtCEPDescarrega.ArrowPersonalized = False
+        txtCEPDescarrega.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Triangle
+        txtCEPDescarrega.BackColor = System.Drawing.SystemColors.Info
+        txtCEPDescarrega.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        txtCEPDescarrega.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        txtCEPDescarrega.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        txtCEPDescarrega.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        txtCEPDescarrega.FontSize = Solar.Core.SolarTextBox_.MetroTextBoxSize.Regular
+        txtCEPDescarrega.Location = New System.Drawing.Point(514, 7)
+        txtCEPDescarrega.MaxLength = 11
+        txtCEPDescarrega.MEUBloqueiaDigitacao = Solar.Core.SolarTextBox_.BloqueiaDigitacao.Sim
+        txtCEPDescarrega.MEUDecimais = 2
+        txtCEPDescarrega.MEUFocusColor = System.Drawing.Color.Gold
+        txtCEPDescarrega.MEULostFocusColor = System.Drawing.Color.White
+        txtCEPDescarrega.MEUObrigatorio = Solar.Core.SolarTextBox_.Obrigatorio.Sim
+        txtCEPDescarrega.MEUPassaFoco = Solar.Core.SimNao.Não
+        txtCEPDescarrega.MEUPercentagem = Solar.Core.SolarTextBox_.SimNao2.Não
+        txtCEPDescarrega.MEUTipodeCampo = Solar.Core.SolarTextBox_.TipoCampo.Numerico_Inteiro
+        txtCEPDescarrega.Name = "txtCEPDescarrega"
+        txtCEPDescarrega.PassaFoco = txtcInt
+        txtCEPDescarrega.Size = New System.Drawing.Size(137, 27)
+        txtCEPDescarrega.SizeHeight = 25
+        txtCEPDescarrega.TabIndex = 78169
+        txtCEPDescarrega.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        ToolTip1.SetToolTip(txtCEPDescarrega, "Informe o CEP rerefente ao município de descarregamento.")
+        txtCEPDescarrega.UF = Nothing
+        txtCEPDescarrega.WaterMarkColor = System.Drawing.Color.Silver
+        txtCEPDescarrega.WaterMarkOption = Solar.Core.SolarTextBox_.WaterMarkOP.Text_1
+        txtCEPDescarrega.WaterMarkText = "INFORME O CEP"
+        lblMensagemD.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        lblMensagemD.BackColor = System.Drawing.Color.White
+        lblMensagemD.FlatAppearance.BorderColor = System.Drawing.Color.White
+        lblMensagemD.FlatAppearance.BorderSize = 0
+        lblMensagemD.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
+        lblMensagemD.FlatAppearance.MouseOverBackColor = System.Drawing.Color.White
+        lblMensagemD.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        lblMensagemD.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        lblMensagemD.ForeColor = System.Drawing.Color.Gray
+        lblMensagemD.Image = CType(resources.GetObject("lblMensagemD.Image"), System.Drawing.Image)
+        lblMensagemD.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        lblMensagemD.Location = New System.Drawing.Point(34, 116)
+        lblMensagemD.Name = "lblMensagemD"
+        lblMensagemD.Size = New System.Drawing.Size(601, 81)
+        lblMensagemD.TabIndex = 78137
+        lblMensagemD.Text = "Não foi encontrado nenhum registro!"
+        lblMensagemD.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        lblMensagemD.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        lblMensagemD.UseVisualStyleBackColor = False
+        lblMensagemD.Visible = False
+        txtDocumentoDescarrega.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        txtDocumentoDescarrega.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        txtDocumentoDescarrega.ArrowPersonalized = False
+        txtDocumentoDescarrega.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Triangle
+        txtDocumentoDescarrega.BackColor = System.Drawing.SystemColors.Window
+        txtDocumentoDescarrega.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        txtDocumentoDescarrega.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        txtDocumentoDescarrega.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        txtDocumentoDescarrega.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        txtDocumentoDescarrega.FontSize = Solar.Core.SolarTextBox_.MetroTextBoxSize.Regular
+        txtDocumentoDescarrega.Location = New System.Drawing.Point(126, 46)
+        txtDocumentoDescarrega.MaxLength = 44
+        txtDocumentoDescarrega.MEUBloqueiaDigitacao = Solar.Core.SolarTextBox_.BloqueiaDigitacao.Sim
+        txtDocumentoDescarrega.MEUDecimais = 2
+        txtDocumentoDescarrega.MEUFocusColor = System.Drawing.Color.Gold
+        txtDocumentoDescarrega.MEULostFocusColor = System.Drawing.Color.White
+        txtDocumentoDescarrega.MEUObrigatorio = Solar.Core.SolarTextBox_.Obrigatorio.Sim
+        txtDocumentoDescarrega.MEUPassaFoco = Solar.Core.SimNao.Não
+        txtDocumentoDescarrega.MEUPercentagem = Solar.Core.SolarTextBox_.SimNao2.Não
+        txtDocumentoDescarrega.MEUTipodeCampo = Solar.Core.SolarTextBox_.TipoCampo.Somente_Numeros
+        txtDocumentoDescarrega.Name = "txtDocumentoDescarrega"
+        txtDocumentoDescarrega.PassaFoco = btnAddMD
+        txtDocumentoDescarrega.Size = New System.Drawing.Size(494, 27)
+        txtDocumentoDescarrega.SizeHeight = 25
+        txtDocumentoDescarrega.TabIndex = 6
+        txtDocumentoDescarrega.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        ToolTip1.SetToolTip(txtDocumentoDescarrega, resources.GetString("txtDocumentoDescarrega.ToolTip"))
+        txtDocumentoDescarrega.UF = Nothing
+        txtDocumentoDescarrega.WaterMarkColor = System.Drawing.Color.FromArgb(CType(CType(109, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(109, Byte), Integer))
+        txtDocumentoDescarrega.WaterMarkOption = Solar.Core.SolarTextBox_.WaterMarkOP.Text_1
+        txtDocumentoDescarrega.WaterMarkText = "Chave do Documento Eletrônico "
+        btnAddMD.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        btnAddMD.AutoSize = True
+        btnAddMD.BackColor = System.Drawing.Color.LightGray
+        btnAddMD.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        btnAddMD.Cursor = System.Windows.Forms.Cursors.Hand
+        btnAddMD.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(218, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(44, Byte), Integer))
+        btnAddMD.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
+        btnAddMD.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        btnAddMD.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        btnAddMD.ForeColor = System.Drawing.Color.Black
+        btnAddMD.Image = My.Resources.Resources.add_to_queue_button_16
+        btnAddMD.Location = New System.Drawing.Point(626, 46)
+        btnAddMD.Name = "btnAddMD"
+        btnAddMD.Size = New System.Drawing.Size(25, 27)
+        btnAddMD.TabIndex = 7
+        btnAddMD.UseVisualStyleBackColor = False
+        txtxMuniDesc.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        txtxMuniDesc.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        txtxMuniDesc.ArrowPersonalized = False
+        txtxMuniDesc.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Triangle
+        txtxMuniDesc.BackColor = System.Drawing.SystemColors.Window
+        txtxMuniDesc.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        txtxMuniDesc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        txtxMuniDesc.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        txtxMuniDesc.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        txtxMuniDesc.FontSize = Solar.Core.SolarTextBox_.MetroTextBoxSize.Regular
+        txtxMuniDesc.Location = New System.Drawing.Point(276, 7)
+        txtxMuniDesc.MaxLength = 150
+        txtxMuniDesc.MEUBloqueiaDigitacao = Solar.Core.SolarTextBox_.BloqueiaDigitacao.Sim
+        txtxMuniDesc.MEUDecimais = 2
+        txtxMuniDesc.MEUFocusColor = System.Drawing.Color.Gold
+        txtxMuniDesc.MEULostFocusColor = System.Drawing.Color.White
+        txtxMuniDesc.MEUObrigatorio = Solar.Core.SolarTextBox_.Obrigatorio.Sim
+        txtxMuniDesc.MEUPassaFoco = Solar.Core.SimNao.Não
+        txtxMuniDesc.MEUPercentagem = Solar.Core.SolarTextBox_.SimNao2.Não
+        txtxMuniDesc.MEUTipodeCampo = Solar.Core.SolarTextBox_.TipoCampo.Municipio
+        txtxMuniDesc.Name = "txtxMuniDesc"
+        txtxMuniDesc.PassaFoco = txtDocumentoDescarrega
+        txtxMuniDesc.Size = New System.Drawing.Size(232, 27)
+        txtxMuniDesc.SizeHeight = 25
+        txtxMuniDesc.TabIndex = 5
+        ToolTip1.SetToolTip(txtxMuniDesc, resources.GetString("txtxMuniDesc.ToolTip"))
+        txtxMuniDesc.UF = Nothing
+        txtxMuniDesc.WaterMarkColor = System.Drawing.Color.FromArgb(CType(CType(109, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(109, Byte), Integer))
+        txtxMuniDesc.WaterMarkOption = Solar.Core.SolarTextBox_.WaterMarkOP.Text_1
+        txtxMuniDesc.WaterMarkText = "Digite o Nome do Município"
+        cboUFDesc.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        cboUFDesc.ArrowPersonalized = False
+        cboUFDesc.ArrowStyle = Solar.Core.SolarComboBox_.enumArrowStyle.Triangle
+        cboUFDesc.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        cboUFDesc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        cboUFDesc.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        cboUFDesc.FontSize = Solar.Core.SolarComboBox_.MetroTextBoxSize.Medium
+        cboUFDesc.FormattingEnabled = True
+        cboUFDesc.HighlightColor = System.Drawing.SystemColors.ActiveCaption
+        cboUFDesc.Items.AddRange(New Object() {"AC", "AL", "AM", "AP", "BA", "CE", "DF", "ES", "GO", "MA", "MG", "MS", "MT", "PA", "PB", "PE", "PI", "PR", "RJ", "RN", "RO", "RR", "RS", "SC", "SE", "SP", "TO"})
+        cboUFDesc.Location = New System.Drawing.Point(214, 8)
+        cboUFDesc.MEUBloqueiaDigitacao = Solar.Core.SolarComboBox_.BloqueiaDigitacao.Sim
+        cboUFDesc.MEUFocusColor = System.Drawing.Color.Gold
+        cboUFDesc.MEULostFocusColor = System.Drawing.Color.White
+        cboUFDesc.MEUPassaFoco = Solar.Core.SimNao.Não
+        cboUFDesc.MEUWatermark = "Opcional"
+        cboUFDesc.Name = "cboUFDesc"
+        cboUFDesc.PassaFoco = txtxMuniDesc
+        cboUFDesc.Size = New System.Drawing.Size(56, 28)
+        cboUFDesc.SizeHeight = 27
+        cboUFDesc.TabIndex = 4
+        ToolTip1.SetToolTip(cboUFDesc, resources.GetString("cboUFDesc.ToolTip"))
+        cboUFDesc.WaterMarkColor = System.Drawing.Color.Silver
+        cboUFDesc.WaterMarkOption = Solar.Core.SolarComboBox_.WaterMarkOP.Text_1
+        cboUFDesc.WaterMarkText = "Opcional"
+        gridMDescarrega.AllowUserToAddRows = False
+        gridMDescarrega.AllowUserToDeleteRows = False
+        gridMDescarrega.AllowUserToResizeRows = False
+        gridMDescarrega.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        gridMDescarrega.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        gridMDescarrega.BackgroundColor = System.Drawing.Color.White
+        gridMDescarrega.BorderStyle = System.Windows.Forms.BorderStyle.None
+        gridMDescarrega.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle4.BackColor = System.Drawing.Color.SteelBlue
+        DataGridViewCellStyle4.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        DataGridViewCellStyle4.ForeColor = System.Drawing.Color.White
+        DataGridViewCellStyle4.SelectionBackColor = System.Drawing.SystemColors.MenuHighlight
+        DataGridViewCellStyle4.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        gridMDescarrega.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle4
+        gridMDescarrega.ColumnHeadersHeight = 31
+        gridMDescarrega.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {RemoveDesCarrega, addMunDesCarrega, cMunDesCarrega, UfDescargaColumn, xMunDesCarrega, chaveDoc})
+        gridMDescarrega.Cursor = System.Windows.Forms.Cursors.Hand
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle5.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle5.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        DataGridViewCellStyle5.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        gridMDescarrega.DefaultCellStyle = DataGridViewCellStyle5
+        gridMDescarrega.EnableHeadersVisualStyles = False
+        gridMDescarrega.GridColor = System.Drawing.Color.White
+        gridMDescarrega.Location = New System.Drawing.Point(3, 79)
+        gridMDescarrega.MultiSelect = False
+        gridMDescarrega.Name = "gridMDescarrega"
+        gridMDescarrega.ReadOnly = True
+        gridMDescarrega.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle6.BackColor = System.Drawing.Color.White
+        DataGridViewCellStyle6.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.MenuHighlight
+        DataGridViewCellStyle6.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        gridMDescarrega.RowHeadersDefaultCellStyle = DataGridViewCellStyle6
+        gridMDescarrega.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        gridMDescarrega.Size = New System.Drawing.Size(650, 116)
+        gridMDescarrega.TabIndex = 78129
+        ToolTip1.SetToolTip(gridMDescarrega, "De Duplo Clique na Linha para carregar o Documento.")
+        RemoveDesCarrega.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        RemoveDesCarrega.DataPropertyName = "RemoveDesCarrega"
+        RemoveDesCarrega.HeaderText = "#"
+        RemoveDesCarrega.Name = "RemoveDesCarrega"
+        RemoveDesCarrega.ReadOnly = True
+        RemoveDesCarrega.Width = 22
+        addMunDesCarrega.DataPropertyName = "addMunDesCarrega"
+        addMunDesCarrega.HeaderText = "#"
+        addMunDesCarrega.Image = My.Resources.Resources.add_to_queue_button_16
+        addMunDesCarrega.Name = "addMunDesCarrega"
+        addMunDesCarrega.ReadOnly = True
+        addMunDesCarrega.Visible = False
+        addMunDesCarrega.Width = 24
+        cMunDesCarrega.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        cMunDesCarrega.DataPropertyName = "cMunDesCarrega"
+        cMunDesCarrega.HeaderText = "Código"
+        cMunDesCarrega.Name = "cMunDesCarrega"
+        cMunDesCarrega.ReadOnly = True
+        cMunDesCarrega.Visible = False
+        UfDescargaColumn.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        UfDescargaColumn.DataPropertyName = "UFd"
+        UfDescargaColumn.HeaderText = "UF"
+        UfDescargaColumn.Name = "UFd"
+        UfDescargaColumn.ReadOnly = True
+        UfDescargaColumn.Width = 40
+        xMunDesCarrega.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        xMunDesCarrega.DataPropertyName = "xMunDesCarrega"
+        xMunDesCarrega.HeaderText = "Município"
+        xMunDesCarrega.Name = "xMunDesCarrega"
+        xMunDesCarrega.ReadOnly = True
+        chaveDoc.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        chaveDoc.DataPropertyName = "chaveDoc"
+        chaveDoc.HeaderText = "Documento"
+        chaveDoc.Name = "chaveDoc"
+        chaveDoc.ReadOnly = True
+        ShapeContainer1.Location = New System.Drawing.Point(0, 0)
+        ShapeContainer1.Margin = New System.Windows.Forms.Padding(0)
+        ShapeContainer1.Name = "ShapeContainer1"
+        ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {LineShape8, LineShape1})
+        ShapeContainer1.Size = New System.Drawing.Size(663, 201)
+        ShapeContainer1.TabIndex = 78138
+        ShapeContainer1.TabStop = False
+        NsLabel3.Font = New System.Drawing.Font("Segoe UI", 9.25!, System.Drawing.FontStyle.Bold)
+        NsLabel3.ForeColor = System.Drawing.Color.Navy
+        NsLabel3.Location = New System.Drawing.Point(5, 6)
+        NsLabel3.Name = "NsLabel3"
+        NsLabel3.Size = New System.Drawing.Size(248, 26)
+        NsLabel3.TabIndex = 1
+        NsLabel3.Text = "Município de Descarregamento"
+        NsLabel4.Font = New System.Drawing.Font("Segoe UI", 10.25!, System.Drawing.FontStyle.Bold)
+        NsLabel4.ForeColor = System.Drawing.Color.Navy
+        NsLabel4.Location = New System.Drawing.Point(5, 47)
+        NsLabel4.Name = "NsLabel4"
+        NsLabel4.Size = New System.Drawing.Size(115, 26)
+        NsLabel4.TabIndex = 78136
+        NsLabel4.Text = "*Documento(s)"
+        Splitter1.Location = New System.Drawing.Point(0, 0)
+        Splitter1.Name = "Splitter1"
+        Splitter1.Size = New System.Drawing.Size(3, 657)
+        Splitter1.TabIndex = 4
+        Splitter1.TabStop = False
+        NsGroupBox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        NsGroupBox1.Controls.Add(cbotpEmit)
+        NsGroupBox1.Controls.Add(Label32)
+        NsGroupBox1.Controls.Add(Label1)
+        NsGroupBox1.Controls.Add(picEnderecoCobranca)
+        NsGroupBox1.Controls.Add(Label11)
+        NsGroupBox1.Controls.Add(txtRNTRC)
+        NsGroupBox1.Controls.Add(Label10)
+        NsGroupBox1.Controls.Add(txtIEEmit)
+        NsGroupBox1.Controls.Add(Label9)
+        NsGroupBox1.Controls.Add(txtCNpjEmit)
+        NsGroupBox1.Controls.Add(txtFantEmit)
+        NsGroupBox1.Controls.Add(Label6)
+        NsGroupBox1.Controls.Add(txtRazaoEmit)
+        NsGroupBox1.Controls.Add(ShapeContainer9)
+        NsGroupBox1.Font = New System.Drawing.Font("Segoe UI", 12.25!, System.Drawing.FontStyle.Bold)
+        NsGroupBox1.ForeColor = System.Drawing.Color.SteelBlue
+        NsGroupBox1.Location = New System.Drawing.Point(3, 3)
+        NsGroupBox1.Name = "NsGroupBox1"
+        NsGroupBox1.Size = New System.Drawing.Size(949, 88)
+        NsGroupBox1.TabIndex = 1
+        NsGroupBox1.TabStop = False
+        NsGroupBox1.Text = "Dados do Emitente do MDF-e"
+        cbotpEmit.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        cbotpEmit.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        cbotpEmit.ArrowPersonalized = False
+        cbotpEmit.ArrowStyle = Solar.Core.SolarComboBox_.enumArrowStyle.Triangle
+        cbotpEmit.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        cbotpEmit.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        cbotpEmit.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        cbotpEmit.FontSize = Solar.Core.SolarComboBox_.MetroTextBoxSize.Medium
+        cbotpEmit.FormattingEnabled = True
+        cbotpEmit.HighlightColor = System.Drawing.SystemColors.ActiveCaption
+        cbotpEmit.Items.AddRange(New Object() {"1 - Prestador de serviço de transporte", "2 - Transportador de Carga Própria"})
+        cbotpEmit.Location = New System.Drawing.Point(492, 14)
+        cbotpEmit.MEUBloqueiaDigitacao = Solar.Core.SolarComboBox_.BloqueiaDigitacao.Sim
+        cbotpEmit.MEUFocusColor = System.Drawing.Color.Gold
+        cbotpEmit.MEULostFocusColor = System.Drawing.Color.White
+        cbotpEmit.MEUPassaFoco = Solar.Core.SimNao.Não
+        cbotpEmit.MEUWatermark = "Opcional"
+        cbotpEmit.Name = "cbotpEmit"
+        cbotpEmit.PassaFoco = Nothing
+        cbotpEmit.Size = New System.Drawing.Size(280, 28)
+        cbotpEmit.SizeHeight = 27
+        cbotpEmit.TabIndex = 78139
+        ToolTip1.SetToolTip(cbotpEmit, resources.GetString("cbotpEmit.ToolTip"))
+        cbotpEmit.WaterMarkColor = System.Drawing.Color.Silver
+        cbotpEmit.WaterMarkOption = Solar.Core.SolarComboBox_.WaterMarkOP.Text_1
+        cbotpEmit.WaterMarkText = "Opcional"
+        Label32.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Label32.AutoSize = True
+        Label32.Font = New System.Drawing.Font("Segoe UI Semibold", 8.25!)
+        Label32.ForeColor = System.Drawing.Color.Navy
+        Label32.Location = New System.Drawing.Point(392, 14)
+        Label32.Name = "Label32"
+        Label32.Size = New System.Drawing.Size(94, 13)
+        Label32.TabIndex = 78138
+        Label32.Text = "Tipo de Emitente"
+        Label1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Label1.AutoSize = True
+        Label1.Font = New System.Drawing.Font("Arial", 8.0!)
+        Label1.ForeColor = System.Drawing.Color.Navy
+        Label1.Location = New System.Drawing.Point(435, 42)
+        Label1.Name = "Label1"
+        Label1.Size = New System.Drawing.Size(48, 14)
+        Label1.TabIndex = 78127
+        Label1.Text = "Fantasia"
+        picEnderecoCobranca.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        picEnderecoCobranca.Cursor = System.Windows.Forms.Cursors.Hand
+        picEnderecoCobranca.Image = CType(resources.GetObject("picEnderecoCobranca.Image"), System.Drawing.Image)
+        picEnderecoCobranca.Location = New System.Drawing.Point(395, 39)
+        picEnderecoCobranca.Name = "picEnderecoCobranca"
+        picEnderecoCobranca.Size = New System.Drawing.Size(29, 17)
+        picEnderecoCobranca.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        picEnderecoCobranca.TabIndex = 78126
+        picEnderecoCobranca.TabStop = False
+        picEnderecoCobranca.Tag = "p"
+        Label11.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Label11.AutoSize = True
+        Label11.Font = New System.Drawing.Font("Arial", 8.0!)
+        Label11.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Label11.Location = New System.Drawing.Point(775, 20)
+        Label11.Name = "Label11"
+        Label11.Size = New System.Drawing.Size(58, 14)
+        Label11.TabIndex = 78125
+        Label11.Text = "R.N.T.R.C :"
+        txtRNTRC.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        txtRNTRC.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        txtRNTRC.ArrowPersonalized = False
+        txtRNTRC.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Triangle
+        txtRNTRC.BackColor = System.Drawing.SystemColors.Window
+        txtRNTRC.BorderColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        txtRNTRC.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        txtRNTRC.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        txtRNTRC.Font = New System.Drawing.Font("Segoe UI", 11.0!)
+        txtRNTRC.FontSize = Solar.Core.SolarTextBox_.MetroTextBoxSize.Regular
+        txtRNTRC.Location = New System.Drawing.Point(839, 14)
+        txtRNTRC.MaxLength = 8
+        txtRNTRC.MEUBloqueiaDigitacao = Solar.Core.SolarTextBox_.BloqueiaDigitacao.Sim
+        txtRNTRC.MEUDecimais = 2
+        txtRNTRC.MEUFocusColor = System.Drawing.Color.Gold
+        txtRNTRC.MEULostFocusColor = System.Drawing.Color.White
+        txtRNTRC.MEUObrigatorio = Solar.Core.SolarTextBox_.Obrigatorio.Sim
+        txtRNTRC.MEUPassaFoco = Solar.Core.SimNao.Não
+        txtRNTRC.MEUPercentagem = Solar.Core.SolarTextBox_.SimNao2.Não
+        txtRNTRC.MEUTipodeCampo = Solar.Core.SolarTextBox_.TipoCampo.Somente_Numeros
+        txtRNTRC.Name = "txtRNTRC"
+        txtRNTRC.PassaFoco = Nothing
+        txtRNTRC.Size = New System.Drawing.Size(93, 27)
+        txtRNTRC.SizeHeight = 25
+        txtRNTRC.TabIndex = 78124
+        txtRNTRC.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        ToolTip1.SetToolTip(txtRNTRC, "Campo de Preenchimento Opcional  " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Obrigatório quando o tipo do Emitente for" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "1 - Prestador de serviço de transporte")
+        txtRNTRC.UF = Nothing
+        txtRNTRC.WaterMarkColor = System.Drawing.Color.Silver
+        txtRNTRC.WaterMarkOption = Solar.Core.SolarTextBox_.WaterMarkOP.Text_1
+        txtRNTRC.WaterMarkText = "R.N.T.R.C"
+        Label10.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Label10.AutoSize = True
+        Label10.Font = New System.Drawing.Font("Arial", 8.0!)
+        Label10.ForeColor = System.Drawing.Color.Navy
+        Label10.Location = New System.Drawing.Point(815, 42)
+        Label10.Name = "Label10"
+        Label10.Size = New System.Drawing.Size(89, 14)
+        Label10.TabIndex = 78123
+        Label10.Text = "Incrição Estadual"
+        txtIEEmit.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        txtIEEmit.ArrowColor = System.Drawing.Color.FromArgb(CType(CType(74, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(132, Byte), Integer))
+        txtIEEmit.ArrowPersonalized = False
+        txtIEEmit.ArrowStyle = Solar.Core.SolarTextBox_.enumArrowStyle.Triangle
+        txtIEEmit.BackColor = System.Drawing.SystemColors.Window
+        txtIEEmit.BorderColor = System.Drawing.SystemColors.GradientActiveCaption
+        txtIEEmit.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        txtIEEmit.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+    End Sub
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmMDFe
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents SolarPanel1 As Solar.Core.SolarPanel
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Private WithEvents lblVersao As System.Windows.Forms.Label
+    Public WithEvents SolarBarraMenu As Solar.Core.SolarPanel
+    Friend WithEvents SolarPanel2 As Solar.Core.SolarPanel
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents NsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents tabMDFe As System.Windows.Forms.TabControl
+    Friend WithEvents tabRelacao As System.Windows.Forms.TabPage
+    Friend WithEvents tabDados As System.Windows.Forms.TabPage
+    Friend WithEvents TabEncerramento As System.Windows.Forms.TabPage
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
+    Friend WithEvents NsGroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents NsGroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Private WithEvents picEnderecoCobranca As System.Windows.Forms.PictureBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents txtRNTRC As Solar.Core.SolarTextBox_
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents txtIEEmit As Solar.Core.SolarTextBox_
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents txtCNpjEmit As Solar.Core.SolarTextBox_
+    Public WithEvents txtFantEmit As Solar.Core.SolarTextBox_
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents txtRazaoEmit As Solar.Core.SolarTextBox_
+    Friend WithEvents lblTipoEmissao As System.Windows.Forms.Label
+    Friend WithEvents lblAmbiente As System.Windows.Forms.Label
+    Public WithEvents txtSerie As Solar.Core.SolarTextBox_
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents txtDoc As Solar.Core.SolarTextBox_
+    Friend WithEvents chkDeletar As System.Windows.Forms.CheckBox
+    Private WithEvents btnImprimir As System.Windows.Forms.Button
+    Private WithEvents btnPesquisar As System.Windows.Forms.Button
+    Private WithEvents btnExcluir As System.Windows.Forms.Button
+    Private WithEvents btnNovo As System.Windows.Forms.Button
+    Private WithEvents btnLimpar As System.Windows.Forms.Button
+    Friend WithEvents pnCadastros As Solar.Core.SolarPanel
+    Friend WithEvents cbotpEmit As Solar.Core.SolarComboBox_
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents NsLabel2 As System.Windows.Forms.Label
+    Friend WithEvents NsLabel3 As System.Windows.Forms.Label
+    Friend WithEvents gridMCarrega As System.Windows.Forms.DataGridView
+    Friend WithEvents gridMDescarrega As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewImageColumn2 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents cboUFIni As Solar.Core.SolarComboBox_
+    Public WithEvents txtxMunIni As Solar.Core.SolarTextBox_
+    Private WithEvents btnAddMC As Solar.Core.SolarUIButtonRodape
+    Private WithEvents btnAddMD As Solar.Core.SolarUIButtonRodape
+End Class

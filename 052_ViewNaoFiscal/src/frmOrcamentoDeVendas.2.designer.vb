@@ -1,0 +1,67 @@
+Partial Class frmOrcamentoDeVendas
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents cboCCusto As Solar.Core.SolarComboBox_
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Public WithEvents txtCVend As Solar.Core.SolarTextBox_
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents dtEmissao As Solar.Core.SolarDataPicker_
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents chkUltimosValores As System.Windows.Forms.CheckBox
+    Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Public WithEvents txtHG As Solar.Core.SolarTextBox_
+    Friend WithEvents txtVTotal As Solar.Core.SolarTextBox_
+    Public WithEvents txtvOutroT As Solar.Core.SolarTextBox_
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Public WithEvents txtvDescT As Solar.Core.SolarTextBox_
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents txtSubTotal As Solar.Core.SolarTextBox_
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents btnParcelamento As System.Windows.Forms.Button
+    Friend WithEvents btnPbs As System.Windows.Forms.Button
+    Friend WithEvents SolarPanel8 As Solar.Core.SolarPanel
+    Friend WithEvents SolarSeparator1 As Solar.Core.SolarSeparator
+    Friend WithEvents SolarSeparator4 As Solar.Core.SolarSeparator
+    Friend WithEvents optNCli As System.Windows.Forms.RadioButton
+    Friend WithEvents optCCli As System.Windows.Forms.RadioButton
+    Friend WithEvents SolarPanel5 As Solar.Core.SolarPanel
+    Friend WithEvents optNVend As System.Windows.Forms.RadioButton
+    Friend WithEvents chkCancel As System.Windows.Forms.CheckBox
+    Friend WithEvents optNVendN As System.Windows.Forms.RadioButton
+    Friend WithEvents txtNVend_ As Solar.Core.SolarTextBox_
+    Friend WithEvents txtParametro1 As Solar.Core.SolarTextBox_
+
+    Friend WithEvents dtFim1 As Solar.Core.SolarDataPicker_
+    Friend WithEvents dtInicio1 As Solar.Core.SolarDataPicker_
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Private WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents optDoc As System.Windows.Forms.RadioButton
+    Friend WithEvents ShapeContainer3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents lblRegistros As System.Windows.Forms.Label
+    Friend WithEvents txtCanceladas As Solar.Core.SolarTextBox_
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents txtTotalPeriodo As Solar.Core.SolarTextBox_
+    Friend WithEvents LineShape6 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents dgNFProcessos As System.Windows.Forms.DataGridView
+    Friend WithEvents lblMensagemProcessos As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Pb As Solar.Core.ProgressbarWithPercentage
+    Friend WithEvents optCOI As System.Windows.Forms.RadioButton
+End Class

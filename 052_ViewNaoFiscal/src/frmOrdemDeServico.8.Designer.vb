@@ -1,0 +1,57 @@
+Partial Class frmOrdemDeServico
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dtEmissao As Solar.Core.SolarDataPicker_
+    Friend WithEvents nsGropuConfig As System.Windows.Forms.GroupBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents txtDoc As Solar.Core.SolarTextBox_
+    Friend WithEvents nsGroupPessoa As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Private WithEvents picInfoCliente As System.Windows.Forms.PictureBox
+    Private WithEvents SolarLabel2 As Solar.Core.SolarLabel
+    Private WithEvents SolarUIButtonRodape2 As Solar.Core.SolarUIButtonRodape
+    Private WithEvents picStatus As System.Windows.Forms.PictureBox
+    Private WithEvents picFaturarAcima As System.Windows.Forms.PictureBox
+    Private WithEvents picVIp As System.Windows.Forms.PictureBox
+    Private WithEvents picObsdoCliente As System.Windows.Forms.PictureBox
+    Private WithEvents picFazendaCliente As System.Windows.Forms.PictureBox
+    Private WithEvents picEnderecoCobranca As System.Windows.Forms.PictureBox
+    Public WithEvents txtCClifor As Solar.Core.SolarTextBox_
+    Friend WithEvents ngGroupCOI As System.Windows.Forms.GroupBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Private WithEvents SolarLabel1 As Solar.Core.SolarLabel
+    Private WithEvents SolarUIButtonRodape1 As Solar.Core.SolarUIButtonRodape
+    Public WithEvents cboCOi As Solar.Core.SolarTextBox_
+    Private WithEvents picInfoCoi As System.Windows.Forms.PictureBox
+    Friend WithEvents dgvProdutos As System.Windows.Forms.DataGridView
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Private WithEvents btnNovo As System.Windows.Forms.Button
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents TabRelacao As System.Windows.Forms.TabPage
+    Friend WithEvents lblMensagemProdutos2 As System.Windows.Forms.Button
+    Friend WithEvents dgvProdutos2 As System.Windows.Forms.DataGridView
+    Friend WithEvents CProd2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ref2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NProd2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents UN2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents qCOM2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents vUnCom2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents vProd2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MI2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lblMensagemProcessos As System.Windows.Forms.Button
+    Friend WithEvents dgNFProcessos As System.Windows.Forms.DataGridView
+    Friend WithEvents lblRegistros As System.Windows.Forms.Label
+    Friend WithEvents txtCanceladas As Solar.Core.SolarTextBox_
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalPeriodo As Solar.Core.SolarTextBox_
+    Friend WithEvents ShapeContainer3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape6 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents SolarPanel8 As Solar.Core.SolarPanel
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+End Class

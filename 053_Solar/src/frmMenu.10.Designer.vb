@@ -1,0 +1,56 @@
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Private WithEvents btnAreceber As System.Windows.Forms.Button
+    Friend WithEvents NsControlButton1 As System.Windows.Forms.Button
+    Private WithEvents Button9 As System.Windows.Forms.Button
+    Public WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Private WithEvents btnContasRecebidas As System.Windows.Forms.Button
+    Friend WithEvents lblRight As System.Windows.Forms.Label
+    Friend WithEvents lblLeft As System.Windows.Forms.Label
+    Private WithEvents Button10 As System.Windows.Forms.Button
+    Private WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents pncareceber As Solar.Core.SolarPanel
+    Friend WithEvents lblCAreceber As System.Windows.Forms.Label
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents BackAvisos As System.ComponentModel.BackgroundWorker
+    Friend WithEvents pnapagar As Solar.Core.SolarPanel
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents lblapagar As System.Windows.Forms.Label
+    Private WithEvents btnMmAPagar As System.Windows.Forms.Button
+    Public WithEvents pnSubFinanceiroAP As Solar.Core.SolarPanel
+    Private WithEvents btnApagar As System.Windows.Forms.Button
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Chart1 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents Chart2 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents Chart3 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents Button15 As System.Windows.Forms.Button
+    Public WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Private WithEvents Button16 As System.Windows.Forms.Button
+    Public WithEvents PictureBox7 As System.Windows.Forms.PictureBox
+    Private WithEvents btnPDV2 As System.Windows.Forms.Button
+    Friend WithEvents Chart4 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Private WithEvents lblResolucao As System.Windows.Forms.Label
+    Public WithEvents PictureBox8 As System.Windows.Forms.PictureBox
+    Private WithEvents btnPDV3 As System.Windows.Forms.Button
+    Public WithEvents pnVendas As Solar.Core.SolarPanel
+    Private WithEvents btnPedidoDeVendas As System.Windows.Forms.Button
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Private WithEvents lblAtualizacao As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents chkAtualizar As System.Windows.Forms.CheckBox
+    Private WithEvents btnImportarXML As System.Windows.Forms.Button
+    Private WithEvents Button3 As System.Windows.Forms.Button
+    Public WithEvents PictureBox9 As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox10 As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox11 As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox12 As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox13 As System.Windows.Forms.PictureBox
+    Private WithEvents btnRContasPagas As System.Windows.Forms.Button
+    Private WithEvents btnBancos As Button
+    Private WithEvents btnCadCheques As Button
+End Class

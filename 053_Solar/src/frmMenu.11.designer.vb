@@ -1,0 +1,53 @@
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Timer6 As System.Windows.Forms.Timer
+    Private WithEvents Button17 As System.Windows.Forms.Button
+    Private WithEvents btnEntradaNF As System.Windows.Forms.Button
+    Friend WithEvents PrevisaoDoTempo1 As System.Windows.Forms.WebBrowser
+    Friend WithEvents BackSaberUsuario As System.ComponentModel.BackgroundWorker
+    Private WithEvents Button18 As System.Windows.Forms.Button
+    Private WithEvents Button25 As System.Windows.Forms.Button
+    Private WithEvents Button24 As System.Windows.Forms.Button
+    Private WithEvents Button23 As System.Windows.Forms.Button
+    Private WithEvents Button22 As System.Windows.Forms.Button
+    Private WithEvents Button21 As System.Windows.Forms.Button
+    Private WithEvents Button19 As System.Windows.Forms.Button
+    Private WithEvents Button20 As System.Windows.Forms.Button
+    Private WithEvents Button27 As System.Windows.Forms.Button
+    Private WithEvents Button26 As System.Windows.Forms.Button
+    Private WithEvents Button28 As System.Windows.Forms.Button
+    Friend WithEvents pnAtalhos As System.Windows.Forms.TableLayoutPanel
+    Public WithEvents PictureBox14 As System.Windows.Forms.PictureBox
+    Private WithEvents btnSpedFiscal As System.Windows.Forms.Button
+    Private WithEvents btnSpedContribuicoes As System.Windows.Forms.Button
+    Private WithEvents Button29 As System.Windows.Forms.Button
+    Private WithEvents Button30 As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Private WithEvents Button32 As System.Windows.Forms.Button
+    Private WithEvents Button31 As System.Windows.Forms.Button
+    Private WithEvents Button33 As System.Windows.Forms.Button
+    Private WithEvents Button34 As System.Windows.Forms.Button
+    Private WithEvents Button35 As System.Windows.Forms.Button
+    Private WithEvents Button37 As System.Windows.Forms.Button
+    Private WithEvents Button36 As System.Windows.Forms.Button
+    Private WithEvents Button38 As System.Windows.Forms.Button
+    Private WithEvents Button39 As System.Windows.Forms.Button
+    Private WithEvents Button40 As System.Windows.Forms.Button
+    Private WithEvents btnSenso As System.Windows.Forms.Button
+    Private WithEvents btnAnversariantes As System.Windows.Forms.Button
+    Public WithEvents PictureBox15 As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox16 As System.Windows.Forms.PictureBox
+    Private WithEvents Button42 As System.Windows.Forms.Button
+    Private WithEvents btnFolha As System.Windows.Forms.Button
+    Friend WithEvents tmVencimento As System.Windows.Forms.Timer
+    Friend WithEvents tmChavesRemota As System.Windows.Forms.Timer
+    Private WithEvents btnConfig As System.Windows.Forms.Button
+    Private WithEvents Button43 As System.Windows.Forms.Button
+    Friend WithEvents bkgInternetSOLAR As System.ComponentModel.BackgroundWorker
+    Private WithEvents Button44 As System.Windows.Forms.Button
+    Private WithEvents Button45 As System.Windows.Forms.Button
+    Friend WithEvents tmXMLContador As System.Windows.Forms.Timer
+    Private WithEvents btnRequisicao As System.Windows.Forms.Button
+    Private WithEvents Button46 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Private WithEvents btnNCM As System.Windows.Forms.Button
+    Private WithEvents btnIsentos As System.Windows.Forms.Button
+    Private WithEvents btnCest As System.Windows.Forms.Button
+    Private WithEvents btnPrecoVenda As System.Windows.Forms.Button
+    Friend WithEvents Timer4 As System.Windows.Forms.Timer
+    Private WithEvents btnSeguranca As System.Windows.Forms.Button
+    Public WithEvents pnSeguranca As Solar.Core.SolarPanel
+    Private WithEvents btnLiberacao As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents pnRelatorios As Solar.Core.SolarPanel
+    Private WithEvents btnRelCad As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents pnSubRelCadastros As Solar.Core.SolarPanel
+    Private WithEvents btnFichaInd As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Private WithEvents btnRelCompras As System.Windows.Forms.Button
+    Public WithEvents pnSubRelCompras As Solar.Core.SolarPanel
+    Private WithEvents btnComparativoEntraES As System.Windows.Forms.Button
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Private WithEvents btnBuscaAreceber As System.Windows.Forms.Button
+    Public WithEvents pnFinanceiro As Solar.Core.SolarPanel
+    Private WithEvents btnMmAreceber As System.Windows.Forms.Button
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Private WithEvents Button1 As System.Windows.Forms.Button
+    Private WithEvents btnEtiqP As System.Windows.Forms.Button
+    Private WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents lblValidadeCertificado As System.Windows.Forms.Label
+    Private WithEvents btnCalcularPreco As System.Windows.Forms.Button
+    Public WithEvents pnCompras As Solar.Core.SolarPanel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents pnConfig As Solar.Core.SolarPanel
+    Private WithEvents btnAtualizar As System.Windows.Forms.Button
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lblAvisoAtualizacao As System.Windows.Forms.Label
+    Friend WithEvents tmAlertaUsuario As System.Windows.Forms.Timer
+    Friend WithEvents BkVerSeAtualizadorTaAtivo As System.ComponentModel.BackgroundWorker
+    Private WithEvents btnGerencial1 As System.Windows.Forms.Button
+    Private WithEvents btnDownloadXML As System.Windows.Forms.Button
+    Private WithEvents btnCte As System.Windows.Forms.Button
+    Private WithEvents Button6 As System.Windows.Forms.Button
+    Private WithEvents btnRelFinanceiro As System.Windows.Forms.Button
+    Public WithEvents pnSubRelFinanceiro As Solar.Core.SolarPanel
+    Private WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Private WithEvents Button8 As System.Windows.Forms.Button
+    Private WithEvents btnMDfe As System.Windows.Forms.Button
+    Private WithEvents btnRelVendas As System.Windows.Forms.Button
+    Public WithEvents pnSubRelVendas As Solar.Core.SolarPanel
+    Private WithEvents btnRelVendasML As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents NsControlButton2 As System.Windows.Forms.Button
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+End Class
