@@ -117,7 +117,7 @@ Public Class EFD
                     GravaLinha(.REG_0110.RetornaRegistro, _QTD_LIN_0)
                     ' The 0111 line is written only for this credit appropriation method. In that
                     ' case REG_0111 must be set, or this line fails.
-                    If .REG_0110.IND_APRO_CRED = T_IND_APRO_CRED.icTotalMensal Then
+                    If .REG_0110.IND_APRO_CRED = T_IND_APRO_CRED.iacMetRatProporc Then
                         GravaLinha(.REG_0110.REG_0111.RetornaRegistro, _QTD_LIN_0)
                     End If
                 End If
@@ -333,6 +333,10 @@ Public Class EFD
                             Next
 
                         Next
+
+                        For Each rgC_489 In rgC_400.REG_C489
+                            GravaLinha(rgC_489.RetornaRegistro, _QTD_LIN_C)
+                        Next
                     Next
 
                     For Each rgC_490 In rgC_010.REG_C490
@@ -410,8 +414,8 @@ Public Class EFD
                             GravaLinha(rgC_880.RetornaRegistro, _QTD_LIN_C)
                         Next
 
-                        For Each rgC_880 In rgC_860.REG_C880
-                            GravaLinha(rgC_880.RetornaRegistro, _QTD_LIN_C)
+                        For Each rgC_890 In rgC_860.REG_C890
+                            GravaLinha(rgC_890.RetornaRegistro, _QTD_LIN_C)
                         Next
                     Next
                 Next
@@ -853,6 +857,10 @@ Public Class EFD
 
                 For Each r1_1800 In .REG_1800
                     GravaLinha(r1_1800.RetornaRegistro, _QTD_LIN_1)
+
+                    For Each r1_1809 In r1_1800.REG_1809
+                        GravaLinha(r1_1809.RetornaRegistro, _QTD_LIN_1)
+                    Next
                 Next
 
                 For Each r1_1900 In .REG_1900

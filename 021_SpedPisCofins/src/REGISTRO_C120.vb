@@ -13,6 +13,7 @@ Public Class REGISTRO_C120
     Public Function RetornaRegistro() As String
         Dim reg As String = ""
 
+        reg &= "|C120|"
         reg &= CInt(COD_DOC_IMP) & "|"
         reg &= NUM_DOC_IMP & "|"
         ' Two decimals, with the separator taken from the current culture.

@@ -49,6 +49,7 @@ Public Class REGISTRO_C381
 
         Dim str As String = ""
 
+        str += "|C381|"
         str += Me.CST_PIS & "|"
         str += Me.COD_ITEM & "|"
         ' VL_ITEM is not nullable, so it is always written, e.g. 0 becomes "0.00".

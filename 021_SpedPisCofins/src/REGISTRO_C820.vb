@@ -1,21 +1,8 @@
 ''' <summary>
 ''' Same field order as C810, but the PIS and COFINS bases and rates here are the quantity
-''' fields.
+''' fields. The properties, with the field descriptions, are in REGISTRO_C820.2.vb.
 ''' </summary>
-Public Class REGISTRO_C820
-    Public Property CFOP As String
-    Public Property VL_ITEM As Double
-    Public Property COD_ITEM As String
-    Public Property CST_PIS As String
-    Public Property QUANT_BC_PIS As Double?
-    Public Property ALIQ_PIS_QUANT As Double?
-    Public Property VL_PIS As Double?
-    Public Property CST_COFINS As String
-    Public Property QUANT_BC_COFINS As Double?
-    Public Property ALIQ_COFINS_QUANT As Double?
-    Public Property VL_COFINS As Double?
-    Public Property COD_CTA As String
-
+Partial Public Class REGISTRO_C820
     Public Function RetornaRegistro() As String
         Dim Reg As String = ""
         Reg += "|C820" + "|"

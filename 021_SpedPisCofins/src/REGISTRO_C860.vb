@@ -13,6 +13,7 @@ Public Class REGISTRO_C860
     Public Function RetornaRegistro() As String
         Dim Registro As String = ""
 
+        Registro += "|C860|"
         Registro += COD_MOD & "|"
         Registro += NR_SAT & "|"
         ' An empty date field keeps DOC_INI and DOC_FIM in place.

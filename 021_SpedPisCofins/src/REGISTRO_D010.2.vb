@@ -1,5 +1,4 @@
-Public Class REGISTRO_D010
-    Public Property CNPJ As String
+Partial Public Class REGISTRO_D010
     Public Property REG_D100 As New List(Of REGISTRO_D100)
     Public Property REG_D200 As New List(Of REGISTRO_D200)
     Public Property REG_D300 As New List(Of REGISTRO_D300)

@@ -1,7 +1,7 @@
 ''' <summary>
-''' Holds only CNPJ and has no RetornaRegistro of its own.
+''' Holds the CNPJ; the child lists and RetornaRegistro are in REGISTRO_D010.2.vb.
 ''' </summary>
-Public Class REGISTRO_D010
+Partial Public Class REGISTRO_D010
     Public Property CNPJ As String
 
 End Class

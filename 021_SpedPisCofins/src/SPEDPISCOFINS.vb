@@ -4,8 +4,40 @@
 'OCORRÊNCIA - 1:1
 #Region "0110"
 
+''' <summary>
+''' The regime of the period. REG_0111 is not written by RetornaRegistro: the caller writes it after
+''' this line when the credits are apportioned by gross revenue.
+''' </summary>
+Public Class REGISTRO_0110
 
+    'CAMPOS PÚBLICOS DO REGISTRO
+    Public Property COD_INC_TRIB As T_COD_INC_TRIB
+    Public Property IND_APRO_CRED As T_IND_APRO_CRED?
+    Public Property COD_TIPO_CONT As T_COD_TIPO_CONT?
+    Public Property IND_REG_CUM As T_IND_REG_CUM?
 
+    'REGISTRO FILHO DE 0110
+    Public Property REG_0111 As REGISTRO_0111
+
+    'FUNÇÃO RETORNA STRING FORMATADO DO REGISTRO
+    Public Function RetornaRegistro() As String
+
+        'REGISTRO
+        Dim Saida As String = ""
+
+        Saida += "|0110|"
+        Saida += CInt(COD_INC_TRIB) & "|" 'N
+        ' The optional indicators write only their delimiter when they have no value.
+        If IND_APRO_CRED.HasValue Then Saida += CInt(IND_APRO_CRED) & "|" Else Saida += "|" 'N
+        If COD_TIPO_CONT.HasValue Then Saida += CInt(COD_TIPO_CONT) & "|" Else Saida += "|" 'N
+        If IND_REG_CUM.HasValue Then Saida += CInt(IND_REG_CUM) & "|" Else Saida += "|" 'N
+
+        'RETORNO
+        Return Saida
+
+    End Function
+
+End Class
 
 #End Region
 
@@ -141,7 +173,28 @@ End Class
 'OCORRÊNCIA - 0:N
 #Region "0190"
 
+Public Class REGISTRO_0190
 
+    'CAMPOS PÚBLICOS DO REGISTRO
+    Public Property UNID As String
+    Public Property DESCR As String
+
+    'FUNÇÃO RETORNA STRING FORMATADO DO REGISTRO
+    Public Function RetornaRegistro() As String
+
+        'REGISTRO
+        Dim Saida As String = ""
+
+        Saida += "|0190|"
+        Saida += UNID & "|"
+        Saida += DESCR & "|"
+
+        'RETORNO
+        Return Saida
+
+    End Function
+
+End Class
 
 #End Region
 

@@ -4,5 +4,5 @@
 Public Enum T_TIPO_ESCRIT As Byte
 
     tpOriginal = 0
-    tpRetificadora = 0
+    tpRetificadora = 1
 End Enum

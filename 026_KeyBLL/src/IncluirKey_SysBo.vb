@@ -1,7 +1,7 @@
 Imports Key.DAL
 Public Class IncluirKey_SysBo
     Private _novaChave As IncluirKey_SysDao
-    Public Function Incluir(Chave As Integer, Nome As String, Valor As String, Desab As Boolean) As Boolean
+    Public Function IncluirKey_SysBo(Chave As Integer, Nome As String, Valor As String, Desab As Boolean) As Boolean
         Try
             _novaChave = New IncluirKey_SysDao()
             Dim inserido As Boolean = _novaChave.IncluirKey_Sys(Chave, Nome, Valor, Desab)

@@ -53,6 +53,16 @@ Partial Friend NotInheritable Class MySettings
             Return CType(Me("Comandos_DAL_wssolar_n_GC"), String)
         End Get
     End Property
+
+    <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString), _
+     Global.System.Configuration.DefaultSettingValueAttribute("")> _
+    Public ReadOnly Property ConexaoSQL() As String
+        Get
+            Return CType(Me("ConexaoSQL"), String)
+        End Get
+    End Property
 End Class
 End Namespace
 
