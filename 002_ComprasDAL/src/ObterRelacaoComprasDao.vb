@@ -149,7 +149,7 @@ Public Class ObterRelacaoComprasDao
                     Campos(6, 1) = ""
                 End If
 
-                Campos(7, 0) = "Entrada.NRest like "
+                Campos(7, 0) = "Entrada.NResp like "
                 If Trim(_responsavel) <> "" Then
                     Campos(7, 1) = "@NResp"
                     .Parameters.Add("@NResp", OleDbType.Char).Value = "%" & _responsavel.ToString & "%"
