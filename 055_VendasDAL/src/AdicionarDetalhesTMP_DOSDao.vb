@@ -36,8 +36,8 @@ Public Class AdicionarDetalhesTMP_DOSDao
                 Dim SQL As String = ""
 
                 Dim array(,) As Object
-                ' The array has rows 0 to 25, and rows 0 to 23 are filled. Row 24 stays Nothing,
-                ' which compares equal to "" and is skipped; row 25 is never read.
+                ' The array has rows 0 to 25, and rows 0 to 21 and 23 are filled. Rows 22 and 24
+                ' stay Nothing, which compares equal to "" and is skipped; row 25 is never read.
                 ReDim array(25, 1)
                 Dim cont As Integer = 0
 
@@ -207,13 +207,6 @@ Public Class AdicionarDetalhesTMP_DOSDao
                     array(21, 1) = ""
                 End If
 
-                array(22, 0) = "ObsOS"
-                If _Venda.Cid.Trim <> "" Then
-                    array(22, 1) = "?"
-                    .Parameters.AddWithValue("?", _Venda.Cid.Trim)
-                Else
-                    array(22, 1) = ""
-                End If
 
                 array(23, 0) = "CTEC"
                 If _Venda.CTEC > 0 Then

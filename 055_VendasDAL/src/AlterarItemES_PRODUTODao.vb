@@ -365,9 +365,9 @@ Public Class AlterarItemES_PRODUTODao
                 End If
 
                 _values(39, 0) = "Espe="
-                If _ES_PRODUTO.chkEdit.HasValue Then
+                If _ES_PRODUTO.Espe.HasValue Then
                     _values(39, 1) = "?"
-                    .Parameters.AddWithValue("?", _ES_PRODUTO.chkEdit)
+                    .Parameters.AddWithValue("?", _ES_PRODUTO.Espe)
                 Else
                     _values(39, 1) = ""
                 End If

@@ -55,6 +55,7 @@ liberarGridNovamente:
                 tentivas += 1
                 If tentivas = 3 Then
                     Status = False
+                    Return Status
                 End If
                 GoTo liberarGridNovamente
             Else

@@ -701,7 +701,7 @@ Fim:
                 tipo = "OR"
             End If
             tabela = ""
-            Select Case tipo.Trim
+            Select Case tipoNextpopulation
                 Case "OS", "PD", "P.COMPRA", "PROPOSTA", "RQ"
                     tabela = "VENDA"
                 Case Else
@@ -923,9 +923,10 @@ Fim:
             Case Else
                 tabela1 = "TMP_DOS"
         End Select
-        ' The lookup key is the type prefix followed by the number passed through ZeroFill with
-        ' width 7. It is compared with VENDA or TMP_DOS Doc as a whole string.
-        Doc = tipo & ZeroFill(Doc.ToString, 7)
+        ' The lookup key is the type prefix (PROPOSTA is saved under "OR") followed by the number
+        ' passed through ZeroFill with width 7. It is compared with VENDA or TMP_DOS Doc as a whole
+        ' string.
+        Doc = If(tipo.Trim = "PROPOSTA", "OR", tipo) & ZeroFill(Doc.ToString, 7)
         Dim condc As Boolean = False
         Try
 
