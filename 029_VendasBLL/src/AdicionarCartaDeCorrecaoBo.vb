@@ -5,7 +5,7 @@ Public Class AdicionarCartaDeCorrecaoBo
     ''' All arguments, including the caller's control number, go to the DAO unchanged. A false
     ''' result raises AdicionarCartaDeCorrecaoExceptions, so callers never see False.
     ''' </summary>
-    Public Function c(ByVal Doc As String, ByVal Correcao As String, ByVal CClifor As Integer, ByVal _UltimoControle As Integer) As Boolean
+    Public Function AdicionarCartaDeCorrecaoBo(ByVal Doc As String, ByVal Correcao As String, ByVal CClifor As Integer, ByVal _UltimoControle As Integer) As Boolean
         Try
             _novaCartaDeCorrecao = New AdicionarCartaDeCorrecaoDao
             Dim Retorno As Boolean = _novaCartaDeCorrecao.AdicionarCartaDeCorrecaoBo(Doc, Correcao, CClifor, _UltimoControle)

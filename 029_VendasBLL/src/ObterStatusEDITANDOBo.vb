@@ -6,7 +6,7 @@ Public Class ObterStatusEDITANDOBo
     ''' TABELA is VENDA when omitted. A Nothing result or a DAO error surfaces as
     ''' ObterRelacaoCTeExceptions.
     ''' </summary>
-    Function ObterStatusEDITANDO(ByVal Doc As String, Optional ByVal TABELA As String = "VENDA") As DataTable
+    Function ObterStatusEDITANDOBo(ByVal Doc As String, Optional ByVal TABELA As String = "VENDA") As DataTable
         Try
 
             _ObterStatusEDITANDO = New ObterStatusEDITANDODao

@@ -8,7 +8,7 @@ Namespace Solar.Extencao
     ''' The program's shared helpers, called as ExtencaoSolar.X(...), as X(...) where the namespace
     ''' is imported, or as extension methods on the value.
     ''' </summary>
-    Public Module ExtencaoSolar
+    Partial Public Module ExtencaoSolar
 
         ''' <summary>
         ''' Prepares a text for the fiscal documents (NF-e and the like), for file names and for

@@ -1,0 +1,7 @@
+Public Class ObterUltimaNFCeExceptions
+    Inherits Exception
+
+    Public Sub New()
+    End Sub
+
+End Class

@@ -1,0 +1,11 @@
+Public Class ObterUltimaNFeExceptions
+    Inherits Exception
+
+    Public Sub New()
+    End Sub
+
+    Public Sub New(ByVal message As String)
+        MyBase.New(message)
+    End Sub
+
+End Class
