@@ -90,10 +90,17 @@ Public Class Pessoa
         End Set
     End Property
     ''' <summary>
-    ''' The property name differs from its backing field: n reads and writes mPessoa. Renaming
-    ''' either one breaks callers or bindings that use the name n.
+    ''' n and Pessoa both read and write mPessoa ("F" or "J"); the callers use Pessoa.
     ''' </summary>
     Public Property n() As String
+        Get
+            Return mPessoa
+        End Get
+        Set(ByVal Value As String)
+            mPessoa = Value
+        End Set
+    End Property
+    Public Property Pessoa() As String
         Get
             Return mPessoa
         End Get

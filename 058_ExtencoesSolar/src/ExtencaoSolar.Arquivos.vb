@@ -241,6 +241,49 @@ Namespace Solar.Extencao
             End Try
         End Function
 
+        ''' <summary>
+        ''' Writes <paramref name="chave"/>=<paramref name="valor"/> in the section [<paramref name="secao"/>]
+        ''' of the INI file <paramref name="arquivo"/>, as the Windows profile functions do: the key's
+        ''' line is replaced where it exists (section and key names ignore case), the key is added at
+        ''' the end of its section otherwise, and the section and the file are created where missing.
+        ''' </summary>
+        Public Sub WriteINI(ByVal secao As String, ByVal chave As String, ByVal valor As String, ByVal arquivo As String)
+            Dim linhas As New List(Of String)
+            If File.Exists(arquivo) Then linhas.AddRange(File.ReadAllLines(arquivo, Encoding.Default))
+            Dim inicio As Integer = -1
+            For i As Integer = 0 To linhas.Count - 1
+                If String.Equals(linhas(i).Trim, "[" & secao & "]", StringComparison.OrdinalIgnoreCase) Then inicio = i : Exit For
+            Next
+            Dim novaLinha As String = chave & "=" & If(valor, "")
+            If inicio < 0 Then
+                linhas.Add("[" & secao & "]")
+                linhas.Add(novaLinha)
+            Else
+                Dim fim As Integer = linhas.Count
+                For i As Integer = inicio + 1 To linhas.Count - 1
+                    If linhas(i).Trim.StartsWith("[") Then fim = i : Exit For
+                Next
+                Dim achou As Boolean = False
+                For i As Integer = inicio + 1 To fim - 1
+                    Dim igual As Integer = linhas(i).IndexOf("="c)
+                    If igual > 0 AndAlso String.Equals(linhas(i).Substring(0, igual).Trim, chave, StringComparison.OrdinalIgnoreCase) Then
+                        linhas(i) = novaLinha
+                        achou = True
+                        Exit For
+                    End If
+                Next
+                If Not achou Then
+                    ' After the section's last non-blank line.
+                    Dim pos As Integer = fim
+                    Do While pos - 1 > inicio AndAlso linhas(pos - 1).Trim = ""
+                        pos -= 1
+                    Loop
+                    linhas.Insert(pos, novaLinha)
+                End If
+            End If
+            File.WriteAllLines(arquivo, linhas, Encoding.Default)
+        End Sub
+
     End Module
 
 End Namespace

@@ -311,6 +311,19 @@ Namespace Solar.Extencao
             Return String.Join(" e ", partes)
         End Function
 
+        ''' <summary>
+        ''' The strongest cleaning of a text for the fiscal XML: what PreparaStringNFe(texto, False,
+        ''' False) gives, with every character outside printable ASCII (32 to 126) also removed.
+        ''' </summary>
+        Public Function TerminadeArrancarosErros(ByVal texto As String) As String
+            Dim limpo As String = PreparaStringNFe(texto, False, False)
+            Dim sb As New StringBuilder
+            For Each ch As Char In limpo
+                If AscW(ch) >= 32 AndAlso AscW(ch) <= 126 Then sb.Append(ch)
+            Next
+            Return RemoveEspacosDuplos(sb.ToString).Trim
+        End Function
+
     End Module
 
 End Namespace

@@ -1,0 +1,33 @@
+''' <summary>
+''' One title of the accounts payable (table APagar). Text fields start as "" and amounts as 0;
+''' the dates stay Nothing until set. Forma holds the payment form's code as text.
+''' </summary>
+Public Class Apagar
+    Public Property ID As Integer
+    Public Property Origem1 As String = ""
+    Public Property Origem2 As String = ""
+    Public Property CCliFor As Integer = 0
+    Public Property NCliFor As String = ""
+    Public Property Bco As String = ""
+    Public Property TDoc As String = ""
+    Public Property Doc As String = ""
+    Public Property Obs1 As String = ""
+    Public Property Forma As String = ""
+    Public Property CConta As Integer = 0
+    Public Property CMoeda As Integer = 0
+    Public Property CVend As Integer = 0
+    Public Property CCusto As Integer = 0
+    Public Property COutro As Integer = 0
+    Public Property DMov As Date?
+    Public Property DEmis As Date?
+    Public Property DVenc As Date?
+    Public Property DDesc As Date?
+    Public Property Valor As Double = 0
+    Public Property Saldo As Double = 0
+    Public Property Juro As Double = 0
+    Public Property JuroM As Double = 0
+    Public Property Multa As Double = 0
+    Public Property iDesc As Double = 0
+    Public Property Desc As Double = 0
+    Public Property Desab As Boolean
+End Class
