@@ -115,7 +115,7 @@ Public Class VerificarSeoNumeroOrigemEstaUsadoDao
                     ' X is the last three digits of the current date-time with separators removed.
                     Dim X = ExtencaoSolar.Right(PegaNUmerodeumaString(FormatDateTime(Date.Now, DateFormat.GeneralDate).ToString), 3)
                     ' LongTime keeps only the clock part, so 10:42:07 becomes 104207.
-                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", X, Date.Now), DateFormat.LongTime))
+                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", Val(X), Date.Now), DateFormat.LongTime))
                     ' That number is scaled by Val(embaralha_numeros(7)) and only its last four
                     ' characters are kept. For example, 104207 × 3 = 312621 gives 2621.
                     DataFinal = ExtencaoSolar.Right((CDbl(DataFinal) * Val(embaralha_numeros(7))).ToString, 4)
@@ -143,7 +143,7 @@ Public Class VerificarSeoNumeroOrigemEstaUsadoDao
             If strTabela.Trim = "CX_RECEBIDAS" Then
                 Do
                     Dim X = ExtencaoSolar.Right(PegaNUmerodeumaString(FormatDateTime(Date.Now, DateFormat.GeneralDate).ToString), 3)
-                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", X, Date.Now), DateFormat.LongTime))
+                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", Val(X), Date.Now), DateFormat.LongTime))
                     DataFinal = ExtencaoSolar.Right((CDbl(DataFinal) * Val(embaralha_numeros(7))).ToString, 4)
                     Data_FinalHH = FormatDateTime(DateAdd("s", Val(DataFinal), Date.Now), DateFormat.GeneralDate)
                     Data_FinalHH = PegaNUmerodeumaString(Data_FinalHH)
@@ -163,7 +163,7 @@ Public Class VerificarSeoNumeroOrigemEstaUsadoDao
             If strTabela.Trim = "ARECEBER" Then
                 Do
                     Dim X = ExtencaoSolar.Right(PegaNUmerodeumaString(FormatDateTime(Date.Now, DateFormat.GeneralDate).ToString), 3)
-                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", X, Date.Now), DateFormat.LongTime))
+                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", Val(X), Date.Now), DateFormat.LongTime))
                     DataFinal = ExtencaoSolar.Right((CDbl(DataFinal) * Val(embaralha_numeros(7))).ToString, 4)
                     Data_FinalHH = FormatDateTime(DateAdd("s", Val(DataFinal), Date.Now), DateFormat.GeneralDate)
                     Data_FinalHH = PegaNUmerodeumaString(Data_FinalHH)
@@ -183,7 +183,7 @@ Public Class VerificarSeoNumeroOrigemEstaUsadoDao
             If strTabela.Trim = "APAGAR" Then
                 Do
                     Dim X = ExtencaoSolar.Right(PegaNUmerodeumaString(FormatDateTime(Date.Now, DateFormat.GeneralDate).ToString), 3)
-                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", X, Date.Now), DateFormat.LongTime))
+                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", Val(X), Date.Now), DateFormat.LongTime))
                     DataFinal = ExtencaoSolar.Right((CDbl(DataFinal) * Val(embaralha_numeros(7))).ToString, 4)
                     Data_FinalHH = FormatDateTime(DateAdd("s", Val(DataFinal), Date.Now), DateFormat.GeneralDate)
                     Data_FinalHH = PegaNUmerodeumaString(Data_FinalHH)
@@ -202,7 +202,7 @@ Public Class VerificarSeoNumeroOrigemEstaUsadoDao
             If strTabela.Trim = "CX_CAIXA" Then
                 Do
                     Dim X = ExtencaoSolar.Right(PegaNUmerodeumaString(FormatDateTime(Date.Now, DateFormat.GeneralDate).ToString), 3)
-                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", X, Date.Now), DateFormat.LongTime))
+                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", Val(X), Date.Now), DateFormat.LongTime))
                     DataFinal = ExtencaoSolar.Right((CDbl(DataFinal) * Val(embaralha_numeros(7))).ToString, 4)
                     Data_FinalHH = FormatDateTime(DateAdd("s", Val(DataFinal), Date.Now), DateFormat.GeneralDate)
                     Data_FinalHH = PegaNUmerodeumaString(Data_FinalHH)
@@ -221,7 +221,7 @@ Public Class VerificarSeoNumeroOrigemEstaUsadoDao
             If strTabela.Trim = "CX_CCOFRE" Then
                 Do
                     Dim X = ExtencaoSolar.Right(PegaNUmerodeumaString(FormatDateTime(Date.Now, DateFormat.GeneralDate).ToString), 3)
-                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", X, Date.Now), DateFormat.LongTime))
+                    DataFinal = PegaNUmerodeumaString(FormatDateTime(DateAdd("d", Val(X), Date.Now), DateFormat.LongTime))
                     DataFinal = ExtencaoSolar.Right((CDbl(DataFinal) * Val(embaralha_numeros(7))).ToString, 4)
                     Data_FinalHH = FormatDateTime(DateAdd("s", Val(DataFinal), Date.Now), DateFormat.GeneralDate)
                     Data_FinalHH = PegaNUmerodeumaString(Data_FinalHH)
