@@ -199,7 +199,7 @@ Public Class AlterarCX_FolhaDao
                     Dim data1 As String = ""
                     Dim datIni As Date = FormatDateTime(PrimeiroDiaMes(DMov), DateFormat.ShortDate)
                     Dim data2 As String = ""
-                    Dim datFim As Date = FormatDateTime(PrimeiroDiaMes(DMov), DateFormat.ShortDate)
+                    Dim datFim As Date = FormatDateTime(UltimoDiaMes(DMov), DateFormat.ShortDate)
 
                     ' Jet reads #...# date literals as month/day/year, so a fixed MM/dd/yyyy
                     ' pattern is used instead of the short date format.

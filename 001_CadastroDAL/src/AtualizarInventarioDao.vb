@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports BoletoBancario.Boleto
+Imports Extencoes_Solar.Solar.Extencao
 Imports Loguin.DAL
 
 ''' <summary>

@@ -399,6 +399,66 @@ Public Class ObterRelacaoVeiculosEmpresaDao
     Private da As New OleDbDataAdapter
     Private Dt As DataTable
 
+    ''' <summary>
+    ''' Lists the company's vehicles (MEU_VEIC) with the name of whom each belongs to (NCliFor),
+    ''' ordered by name. Each filter applies only when given: the texts match any part of the
+    ''' vehicle's name, plate, model year and owner's name; ativo picks active or inactive ones.
+    ''' </summary>
+    Public Function ObterRelacaoVeiculosEmpresa(Optional ByVal nomeVeiculo As String = "",
+                                                Optional ByVal Placa As String = "",
+                                                Optional ByVal AnoModelo As String = "",
+                                                Optional ByVal nomedeQuem As String = "",
+                                                Optional ByVal ativo As Boolean? = Nothing) As DataTable
+        Try
+            Conexao.Conectar()
+            Command.Connection = Conexao.connection
+            Command.CommandType = CommandType.Text
+            Dim strWhere As String = ""
+            ' OleDb binds "?" by position, so each condition adds its parameter in the same order.
+            If nomeVeiculo.Trim <> "" Then
+                strWhere = strWhere & "MEU_VEIC.NVeic Like ? AND "
+                Command.Parameters.AddWithValue("?", "%" & nomeVeiculo.Trim & "%")
+            End If
+            If Placa.Trim <> "" Then
+                strWhere = strWhere & "MEU_VEIC.Placa Like ? AND "
+                Command.Parameters.AddWithValue("?", "%" & Placa.Trim & "%")
+            End If
+            If AnoModelo.Trim <> "" Then
+                strWhere = strWhere & "MEU_VEIC.AnoModelo Like ? AND "
+                Command.Parameters.AddWithValue("?", "%" & AnoModelo.Trim & "%")
+            End If
+            If nomedeQuem.Trim <> "" Then
+                strWhere = strWhere & "CLIFOR.NCliFor Like ? AND "
+                Command.Parameters.AddWithValue("?", "%" & nomedeQuem.Trim & "%")
+            End If
+            If ativo.HasValue Then
+                strWhere = strWhere & "MEU_VEIC.Ativo=? AND "
+                Command.Parameters.AddWithValue("?", ativo.Value)
+            End If
+            If strWhere <> "" Then strWhere = " WHERE " & Left(strWhere, Len(strWhere) - 5)
+            Command.CommandText = "SELECT MEU_VEIC.*, CLIFOR.NCliFor FROM MEU_VEIC " &
+                                  "LEFT JOIN CLIFOR ON MEU_VEIC.cclifor = CLIFOR.CCliFor" & strWhere & " ORDER BY MEU_VEIC.NVeic"
+            da = New OleDbDataAdapter(Command)
+            Dt = New DataTable
+            da.Fill(Dt)
+            Return Dt
+        Catch ex As Exception
+            Throw New Exception(ex.Message)
+        Finally
+            If da IsNot Nothing Then
+                da.Dispose()
+                da = Nothing
+            End If
+            If Command IsNot Nothing Then
+                Command.Cancel()
+                Command.Dispose()
+                Command = Nothing
+            End If
+            GC.Collect()
+            Conexao.Desconectar()
+        End Try
+    End Function
+
 End Class
 
 ''' <summary>
