@@ -3,5 +3,5 @@
 ''' to read the code of the seller or cashier that the user stands for.
 ''' </summary>
 Public Interface IntCClifor
-    Property CCLifor As Integer
+    Property CCLifor As String
 End Interface

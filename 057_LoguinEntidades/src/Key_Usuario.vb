@@ -7,7 +7,7 @@ Public Class Key_Usuario
     Public Property CUsuario As Integer = 0
     Public Property NUsuario As String = ""
     Public Property Senha As String = ""
-    Public Property CCLifor As Integer = 0 Implements IntCClifor.CCLifor
+    Public Property CCLifor As String = "" Implements IntCClifor.CCLifor
     ''' <summary>Days a new password stays valid.</summary>
     Public Property Dias As Integer = 0
     ''' <summary>Date the password expires.</summary>
