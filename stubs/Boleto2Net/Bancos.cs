@@ -51,8 +51,8 @@ namespace Boleto2Net
             if (Cedente == null) throw new Exception("Cedente não informado.");
             ContaBancaria conta = Cedente.ContaBancaria;
             if (conta == null) throw new Exception("Conta bancária do cedente não informada.");
-            Util.ExigeDigitos(conta.Agencia, 1, 4, "Agência");
-            Util.ExigeDigitos(conta.Conta, 1, TamanhoConta, "Conta");
+            Formato.ExigeDigitos(conta.Agencia, 1, 4, "Agência");
+            Formato.ExigeDigitos(conta.Conta, 1, TamanhoConta, "Conta");
             ValidaCedente();
         }
 
@@ -75,18 +75,18 @@ namespace Boleto2Net
             get
             {
                 ContaBancaria c = Cedente.ContaBancaria;
-                return Agencia + Util.ComDigito(c.DigitoAgencia) + " / " + Util.Digitos(c.Conta) + Util.ComDigito(c.DigitoConta);
+                return Agencia + Formato.ComDigito(c.DigitoAgencia) + " / " + Formato.Digitos(c.Conta) + Formato.ComDigito(c.DigitoConta);
             }
         }
 
         internal string Agencia
         {
-            get { return Util.Numero(Cedente.ContaBancaria.Agencia, 4); }
+            get { return Formato.Numero(Cedente.ContaBancaria.Agencia, 4); }
         }
 
         internal string Carteira(Boleto boleto, int tamanho)
         {
-            return Util.Numero(boleto.Carteira, tamanho);
+            return Formato.Numero(boleto.Carteira, tamanho);
         }
     }
 
@@ -99,16 +99,16 @@ namespace Boleto2Net
 
         protected override void ValidaCedente()
         {
-            Util.ExigeDigitos(Cedente.ContaBancaria.CarteiraPadrao, 1, 2, "Carteira");
-            Util.ExigeDigitos(Cedente.Codigo, 0, 20, "Código do cedente");
+            Formato.ExigeDigitos(Cedente.ContaBancaria.CarteiraPadrao, 1, 2, "Carteira");
+            Formato.ExigeDigitos(Cedente.Codigo, 0, 20, "Código do cedente");
         }
 
         internal override void FormataNossoNumero(Boleto boleto)
         {
-            string numero = Util.Numero(boleto.NossoNumero, 11, "Nosso Número");
+            string numero = Formato.Numero(boleto.NossoNumero, 11, "Nosso Número");
             string carteira = Carteira(boleto, 2);
             // Módulo 11 with weights 2 to 7 over carteira + nosso número; remainder 1 gives "P".
-            int resto = Util.SomaPonderada(carteira + numero, 2, 7) % 11;
+            int resto = Formato.SomaPonderada(carteira + numero, 2, 7) % 11;
             boleto.NossoNumero = numero;
             boleto.NossoNumeroDV = resto == 0 ? "0" : resto == 1 ? "P" : (11 - resto).ToString(CultureInfo.InvariantCulture);
             boleto.NossoNumeroFormatado = carteira + "/" + numero + "-" + boleto.NossoNumeroDV;
@@ -117,7 +117,7 @@ namespace Boleto2Net
         internal override string CampoLivre(Boleto boleto)
         {
             // Agency (4), portfolio (2), nosso número without its digit (11), account (7), zero.
-            return Agencia + Carteira(boleto, 2) + boleto.NossoNumero + Util.Numero(Cedente.ContaBancaria.Conta, 7) + "0";
+            return Agencia + Carteira(boleto, 2) + boleto.NossoNumero + Formato.Numero(Cedente.ContaBancaria.Conta, 7) + "0";
         }
     }
 
@@ -129,7 +129,7 @@ namespace Boleto2Net
 
         private string Convenio
         {
-            get { return Util.Digitos(Cedente.Codigo); }
+            get { return Formato.Digitos(Cedente.Codigo); }
         }
 
         protected override void ValidaCedente()
@@ -137,19 +137,19 @@ namespace Boleto2Net
             int tamanho = Convenio.Length;
             if (tamanho != 4 && tamanho != 6 && tamanho != 7)
                 throw new Exception("Convênio do Banco do Brasil deve ter 4, 6 ou 7 dígitos: " + Cedente.Codigo);
-            Util.ExigeDigitos(Cedente.ContaBancaria.CarteiraPadrao, 1, 2, "Carteira");
-            Util.ExigeDigitos(Cedente.ContaBancaria.VariacaoCarteiraPadrao, 0, 3, "Variação da carteira");
+            Formato.ExigeDigitos(Cedente.ContaBancaria.CarteiraPadrao, 1, 2, "Carteira");
+            Formato.ExigeDigitos(Cedente.ContaBancaria.VariacaoCarteiraPadrao, 0, 3, "Variação da carteira");
         }
 
         internal override void FormataNossoNumero(Boleto boleto)
         {
             string convenio = Convenio;
-            string numero = Util.Digitos(boleto.NossoNumero);
+            string numero = Formato.Digitos(boleto.NossoNumero);
             if (convenio.Length == 7)
             {
                 // Agreement (7) + sequence (10), with no check digit.
                 if (!(numero.Length == 17 && numero.StartsWith(convenio, StringComparison.Ordinal)))
-                    numero = convenio + Util.Numero(numero, 10, "Nosso Número");
+                    numero = convenio + Formato.Numero(numero, 10, "Nosso Número");
                 boleto.NossoNumero = numero;
                 boleto.NossoNumeroDV = "";
                 boleto.NossoNumeroFormatado = numero;
@@ -158,8 +158,8 @@ namespace Boleto2Net
             // Agreement (6 or 4) + sequence (5 or 7), with a módulo 11 digit, weights 9 to 2.
             int sequencia = 11 - convenio.Length;
             if (!(numero.Length == 11 && numero.StartsWith(convenio, StringComparison.Ordinal)))
-                numero = convenio + Util.Numero(numero, sequencia, "Nosso Número");
-            int resto = Util.SomaPonderadaDecrescente(numero) % 11;
+                numero = convenio + Formato.Numero(numero, sequencia, "Nosso Número");
+            int resto = Formato.SomaPonderadaDecrescente(numero) % 11;
             boleto.NossoNumero = numero;
             boleto.NossoNumeroDV = resto == 10 ? "X" : resto.ToString(CultureInfo.InvariantCulture);
             boleto.NossoNumeroFormatado = numero + "-" + boleto.NossoNumeroDV;
@@ -169,7 +169,7 @@ namespace Boleto2Net
         {
             if (Convenio.Length == 7)
                 return "000000" + boleto.NossoNumero + Carteira(boleto, 2);
-            return boleto.NossoNumero + Agencia + Util.Numero(Cedente.ContaBancaria.Conta, 8) + Carteira(boleto, 2);
+            return boleto.NossoNumero + Agencia + Formato.Numero(Cedente.ContaBancaria.Conta, 8) + Carteira(boleto, 2);
         }
 
         /// <summary>Agreement field of the CNAB 240 headers: agreement (9), "0014", portfolio (2),
@@ -178,8 +178,8 @@ namespace Boleto2Net
         {
             get
             {
-                return Util.Numero(Convenio, 9) + "0014" + Util.Numero(Cedente.ContaBancaria.CarteiraPadrao, 2)
-                    + Util.Numero(Cedente.ContaBancaria.VariacaoCarteiraPadrao, 3) + "  ";
+                return Formato.Numero(Convenio, 9) + "0014" + Formato.Numero(Cedente.ContaBancaria.CarteiraPadrao, 2)
+                    + Formato.Numero(Cedente.ContaBancaria.VariacaoCarteiraPadrao, 3) + "  ";
             }
         }
     }
@@ -193,22 +193,22 @@ namespace Boleto2Net
         /// <summary>The payee code with its digit, 7 digits.</summary>
         internal string CodigoCliente
         {
-            get { return Util.Numero(Util.Digitos(Cedente.Codigo) + Util.Digitos(Cedente.CodigoDV), 7); }
+            get { return Formato.Numero(Formato.Digitos(Cedente.Codigo) + Formato.Digitos(Cedente.CodigoDV), 7); }
         }
 
         protected override void ValidaCedente()
         {
-            Util.ExigeDigitos(Util.Digitos(Cedente.Codigo) + Util.Digitos(Cedente.CodigoDV), 1, 7, "Código do cedente com dígito");
-            Util.ExigeDigitos(Cedente.ContaBancaria.CarteiraPadrao, 1, 1, "Carteira");
-            Util.ExigeDigitos(Cedente.ContaBancaria.VariacaoCarteiraPadrao, 1, 2, "Modalidade");
+            Formato.ExigeDigitos(Formato.Digitos(Cedente.Codigo) + Formato.Digitos(Cedente.CodigoDV), 1, 7, "Código do cedente com dígito");
+            Formato.ExigeDigitos(Cedente.ContaBancaria.CarteiraPadrao, 1, 1, "Carteira");
+            Formato.ExigeDigitos(Cedente.ContaBancaria.VariacaoCarteiraPadrao, 1, 2, "Modalidade");
         }
 
         internal override void FormataNossoNumero(Boleto boleto)
         {
-            string numero = Util.Numero(boleto.NossoNumero, 7, "Nosso Número");
+            string numero = Formato.Numero(boleto.NossoNumero, 7, "Nosso Número");
             // Agency (4) + client code (10) + nosso número (7), weights 3 1 9 7 from the left;
             // remainder 0 or 1 gives 0, else 11 minus the remainder.
-            string sequencia = Agencia + Util.Numero(CodigoCliente, 10) + numero;
+            string sequencia = Agencia + Formato.Numero(CodigoCliente, 10) + numero;
             int[] pesos = { 3, 1, 9, 7 };
             int soma = 0;
             for (int i = 0; i < sequencia.Length; i++)
@@ -223,7 +223,7 @@ namespace Boleto2Net
         {
             // Portfolio (1), agency (4), modality (2), payee code (7), nosso número with digit (8),
             // instalment (3).
-            return Carteira(boleto, 1) + Agencia + Util.Numero(boleto.VariacaoCarteira, 2) + CodigoCliente
+            return Carteira(boleto, 1) + Agencia + Formato.Numero(boleto.VariacaoCarteira, 2) + CodigoCliente
                 + boleto.NossoNumero + boleto.NossoNumeroDV + "001";
         }
 
@@ -234,7 +234,7 @@ namespace Boleto2Net
     }
 
     /// <summary>Digit and field helpers for the slip and the remittance files.</summary>
-    internal static class Util
+    internal static class Formato
     {
         private static readonly DateTime DataBaseFator = new DateTime(1997, 10, 7);
 

@@ -121,7 +121,7 @@ namespace Boleto2Net
 
         private static string EnderecoCompleto(Endereco endereco)
         {
-            string cep = Util.Digitos(endereco.CEP);
+            string cep = Formato.Digitos(endereco.CEP);
             if (cep.Length == 8) cep = cep.Substring(0, 5) + "-" + cep.Substring(5);
             return endereco.Logradouro + " - " + endereco.Bairro + " - " + endereco.Cidade + "/" + endereco.UF + " - CEP " + cep;
         }

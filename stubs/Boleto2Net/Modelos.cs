@@ -196,7 +196,7 @@ namespace Boleto2Net
             if (banco.Cedente == null) throw new Exception("Boleto sem cedente.");
             if (banco.Cedente.ContaBancaria == null) throw new Exception("Cedente sem conta bancária.");
             if (Sacado == null) throw new Exception("Boleto sem sacado.");
-            if (string.IsNullOrEmpty(Util.Digitos(NossoNumero))) throw new Exception("Nosso Número não informado.");
+            if (string.IsNullOrEmpty(Formato.Digitos(NossoNumero))) throw new Exception("Nosso Número não informado.");
             banco.FormataNossoNumero(this);
             string campoLivre = banco.CampoLivre(this);
             if (campoLivre.Length != 25) throw new Exception("Campo livre do código de barras com " + campoLivre.Length + " posições; o padrão pede 25.");
@@ -205,16 +205,16 @@ namespace Boleto2Net
 
             // FEBRABAN: bank (3), currency 9 (1), check digit (1), due-date factor (4), value (10),
             // free field (25).
-            string semDigito = banco.Codigo + "9" + Util.FatorVencimento(DataVencimento) + centavos.ToString("0000000000") + campoLivre;
-            string codigo = semDigito.Substring(0, 4) + Util.DigitoCodigoBarras(semDigito) + semDigito.Substring(4);
+            string semDigito = banco.Codigo + "9" + Formato.FatorVencimento(DataVencimento) + centavos.ToString("0000000000") + campoLivre;
+            string codigo = semDigito.Substring(0, 4) + Formato.DigitoCodigoBarras(semDigito) + semDigito.Substring(4);
             _codigoBarra.CodigoDeBarras = codigo;
 
             string campo1 = codigo.Substring(0, 4) + codigo.Substring(19, 5);
             string campo2 = codigo.Substring(24, 10);
             string campo3 = codigo.Substring(34, 10);
-            campo1 += Util.Modulo10(campo1);
-            campo2 += Util.Modulo10(campo2);
-            campo3 += Util.Modulo10(campo3);
+            campo1 += Formato.Modulo10(campo1);
+            campo2 += Formato.Modulo10(campo2);
+            campo3 += Formato.Modulo10(campo3);
             _codigoBarra.LinhaDigitavel =
                 campo1.Substring(0, 5) + "." + campo1.Substring(5) + " " +
                 campo2.Substring(0, 5) + "." + campo2.Substring(5) + " " +

@@ -696,7 +696,7 @@ Public Class HSBC
     ''' mapped to 0. Example 12345: 5×2 + 4×3 + 3×4 + 2×5 + 1×6 = 50, and 500 mod 11 = 5.
     ''' </summary>
     Public Shared Function DigitoModulo112a7(intNumero As Long) As Integer
-        Dim multiplicadores As Integer() = New [Integer]() {2, 3, 4, 5, 6, 7, 2, 3, 4, 5, 6, 7}
+        Dim multiplicadores As Integer() = New Integer() {2, 3, 4, 5, 6, 7, 2, 3, 4, 5, 6, 7}
         Dim strNumero As String = intNumero.ToString()
         If strNumero.Length > 16 Then
             Throw New Exception("Número não suportado pela função!")

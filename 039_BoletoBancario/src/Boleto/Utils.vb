@@ -88,7 +88,7 @@ Namespace Boleto
             Dim _cedente = New Cedente()
 
             ' The issuer document is always formatted as a CNPJ, whatever its length.
-            _cedente.CPFCNPJ = Extencoes_Solar.Extencao.FormataCNPJ(cnpj.ToString)
+            _cedente.CPFCNPJ = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.FormataCNPJ(cnpj.ToString)
             _cedente.Nome = nome.Trim.ToUpper
             _cedente.Codigo = codigoCedente
             _cedente.CodigoDV = digitoCodigoCedente
@@ -100,7 +100,7 @@ Namespace Boleto
             _cedente.Endereco.Cidade = cidade.Trim.ToUpper
             _cedente.Endereco.UF = uf.Trim.ToUpper
             ' Only the digits of the CEP are kept.
-            _cedente.Endereco.CEP = Extencoes_Solar.Extencao.PegaNUmerodeumaString(cep)
+            _cedente.Endereco.CEP = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PegaNUmerodeumaString(cep)
             _cedente.ContaBancaria = contaBancaria
 
             Return _cedente
@@ -116,11 +116,11 @@ Namespace Boleto
                                            ByVal cep As String) As Boleto2Net.Sacado
             Dim _cpfcnpj As String = String.Empty
             ' Exactly 14 digits is treated as a CNPJ; any other digit count is formatted as a CPF.
-            Select Case Extencoes_Solar.Extencao.PegaNUmerodeumaString(cnpj).ToString.Length
+            Select Case Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PegaNUmerodeumaString(cnpj).ToString.Length
                 Case 14
-                    _cpfcnpj = Extencoes_Solar.Extencao.FormataCNPJ(cnpj.ToString)
+                    _cpfcnpj = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.FormataCNPJ(cnpj.ToString)
                 Case Else
-                    _cpfcnpj = Extencoes_Solar.Extencao.FormataCPF(cnpj.ToString)
+                    _cpfcnpj = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.FormataCPF(cnpj.ToString)
             End Select
 
             Dim _sacado = New Boleto2Net.Sacado()
@@ -133,7 +133,7 @@ Namespace Boleto
             _sacado.Endereco.Bairro = bairro.Trim.ToUpper
             _sacado.Endereco.Cidade = cidade.Trim.ToUpper
             _sacado.Endereco.UF = uf.Trim.ToUpper
-            _sacado.Endereco.CEP = Extencoes_Solar.Extencao.PegaNUmerodeumaString(cep)
+            _sacado.Endereco.CEP = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PegaNUmerodeumaString(cep)
             Return _sacado
         End Function
         ''' <summary>
@@ -150,11 +150,11 @@ Namespace Boleto
                                          ByVal uf As String, _
                                          ByVal cep As String) As Boleto2Net.Sacado
             Dim _cpfcnpj As String = String.Empty
-            Select Case Extencoes_Solar.Extencao.PegaNUmerodeumaString(cnpj).ToString.Length
+            Select Case Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PegaNUmerodeumaString(cnpj).ToString.Length
                 Case 14
-                    _cpfcnpj = Extencoes_Solar.Extencao.FormataCNPJ(cnpj.ToString)
+                    _cpfcnpj = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.FormataCNPJ(cnpj.ToString)
                 Case Else
-                    _cpfcnpj = Extencoes_Solar.Extencao.FormataCPF(cnpj.ToString)
+                    _cpfcnpj = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.FormataCPF(cnpj.ToString)
             End Select
 
             Dim _sacado = New Boleto2Net.Sacado()
@@ -167,7 +167,7 @@ Namespace Boleto
             _sacado.Endereco.Bairro = bairro.Trim.ToUpper
             _sacado.Endereco.Cidade = cidade.Trim.ToUpper
             _sacado.Endereco.UF = uf.Trim.ToUpper
-            _sacado.Endereco.CEP = Extencoes_Solar.Extencao.PegaNUmerodeumaString(cep)
+            _sacado.Endereco.CEP = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PegaNUmerodeumaString(cep)
             Return _sacado
         End Function
         Friend Shared Function GerarBoleto(ByVal banco As IBanco,
@@ -212,7 +212,7 @@ Namespace Boleto
                 ' document gets the same value. Only NumeroDocumento and
                 ' NumeroControleParticipante carry the parcel, e.g. document 123, parcel 2 gives
                 ' "123-2".
-                Dim nossonumero As String = Extencoes_Solar.Extencao.ZeroFill_BOL(_numerodoc, 7).ToString
+                Dim nossonumero As String = Extencao.ZeroFill_BOL(_numerodoc, 7).ToString
                 If Not _valorDesconto.HasValue Then
                     _valorDesconto = 0
                 End If
@@ -269,7 +269,7 @@ Namespace Boleto
                     boleto.Avalista.Nome = boleto.Avalista.Nome.Replace("Sacado ", " Avalista")
                 End If
                 Dim _grupo As New GrupoDemonstrativo
-                _grupo.Descricao = "PARCELA - " & Extencoes_Solar.Extencao.ZeroFill_BOL(_parcela, 3)
+                _grupo.Descricao = "PARCELA - " & Extencao.ZeroFill_BOL(_parcela, 3)
                 ' The item value goes through a two-decimal string and back, so it is rounded to
                 ' cents using the current culture. Referencia is month/year without zero padding.
                 _grupo.Itens.Add(New ItemDemonstrativo() With {.Descricao = FormatDateTime(_dataVencimento, DateFormat.ShortDate), .Referencia = CStr(boleto.DataVencimento.Month) + "/" + CStr(boleto.DataVencimento.Year), .Valor = CDec(FormatNumber(boleto.ValorTitulo, 2))})
