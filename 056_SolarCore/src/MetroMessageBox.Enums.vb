@@ -102,7 +102,7 @@ Partial Public Class MetroMessageBox
         Critical = MetroMessageBoxIcon.[Error]
     End Enum
 
-    ''' <summary>The button that starts focused, counted from the first one shown.</summary>
+    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
     Public Enum EnumDefaultBoxes
         _Ok = MetroMessageBoxDefaultButton.Button_1
     End Enum
@@ -247,10 +247,9 @@ Partial Public Class MetroMessageBox
         Informacao = MetroMessageBoxIcon.Information
     End Enum
 
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
+    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
     Public Enum TipoBotoes
-        Padrao = MetroMessageBoxButtons.OK
+        Padrao = MetroMessageBoxDefaultButton.Button_1
     End Enum
 
     ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
@@ -394,10 +393,9 @@ Partial Public Class MetroMessageBox
         Warning = MetroMessageBoxIcon.Warning
     End Enum
 
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
+    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
     Public Enum Buttons2
-        btOK = MetroMessageBoxButtons.OK
+        btOK = MetroMessageBoxDefaultButton.Button_1
     End Enum
 
     ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
@@ -418,10 +416,9 @@ Partial Public Class MetroMessageBox
         OK = MetroMessageBoxButtons.OK
     End Enum
 
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
+    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
     Public Enum C__MMB_BOTOES
-        MMB_OK = MetroMessageBoxButtons.OK
+        MMB_OK = MetroMessageBoxDefaultButton.Button_1
     End Enum
 
     ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
@@ -443,10 +440,9 @@ Partial Public Class MetroMessageBox
         Erro = MetroMessageBoxIcon.[Error]
     End Enum
 
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
+    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
     Public Enum TipoButton
-        Ok = MetroMessageBoxButtons.OK
+        Ok = MetroMessageBoxDefaultButton.Button_1
     End Enum
 
     ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
@@ -468,10 +464,9 @@ Partial Public Class MetroMessageBox
         Alert = MetroMessageBoxIcon.Warning
     End Enum
 
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
+    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
     Public Enum BoxButtons
-        [Default] = MetroMessageBoxButtons.OK
+        [Default] = MetroMessageBoxDefaultButton.Button_1
     End Enum
 
     ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>

@@ -186,7 +186,6 @@ Partial Public Class SolarTextBox_
     Protected Overrides Sub OnEnter(e As EventArgs)
         If Not MEUFocusColor.IsEmpty Then BackColor = MEUFocusColor
         MyBase.OnEnter(e)
-        AtualizarMarcaDagua()
     End Sub
 
     Protected Overrides Sub OnLeave(e As EventArgs)
@@ -194,12 +193,21 @@ Partial Public Class SolarTextBox_
         Dim formatado As String = TextoFormatado(Text)
         If formatado <> Text Then Text = formatado
         MyBase.OnLeave(e)
-        AtualizarMarcaDagua()
     End Sub
 
 #End Region
 
 #Region "Watermark"
+
+    Protected Overrides Sub OnGotFocus(e As EventArgs)
+        MyBase.OnGotFocus(e)
+        AtualizarMarcaDagua()
+    End Sub
+
+    Protected Overrides Sub OnLostFocus(e As EventArgs)
+        MyBase.OnLostFocus(e)
+        AtualizarMarcaDagua()
+    End Sub
 
     Protected Overrides Sub OnTextChanged(e As EventArgs)
         MyBase.OnTextChanged(e)
