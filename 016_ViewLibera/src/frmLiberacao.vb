@@ -520,7 +520,8 @@ Public Class frmLiberacao
             NotifyIcon1.ContextMenu = menu_contexto
 
             Dim args() As String = System.Environment.GetCommandLineArgs()
-            If args.Count < 1 Then
+            ' args(0) is the program itself; the main menu hands on the database, the CGC and the user code.
+            If args.Count < 4 Then
                 MsgBox("Este módulo só pode ser invocado pelo MENU PRINCIPAL do Nexo ERP.",
                        MsgBoxStyle.Critical,
                        "Erro Esperado!")
@@ -572,6 +573,10 @@ Public Class frmLiberacao
 
             tmVerifica.Enabled = True
             Timer1.Start()
+
+            Dim _obterChaveConfig As New ObterValorChaveConfigBo
+            dtConfigGeral = _obterChaveConfig.ObterDadosChave("", "")
+            _obterChaveConfig = Nothing
 
             dv = New DataView(dtConfigGeral)
 
