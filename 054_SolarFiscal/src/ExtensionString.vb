@@ -360,7 +360,7 @@ Public Module ExtensionString
         'Troca "." por "," de float.
         'Isto permite receber dados do SAP sem necessidade de ajuste
 
-        Return value.Replace(".", ",").ToFloat
+        Return ToFloat(value.Replace(".", ","))
 
     End Function
 

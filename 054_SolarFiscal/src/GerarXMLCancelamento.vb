@@ -46,7 +46,7 @@ Public Class GerarXMLCancelamento
 #Region "Comentado"
 
     Public Function ObterXmlString(versoes As Versoes) As String
-        Return versoes.ClasseParaXmlString()
+        Return FuncoesXml.ClasseParaXmlString(versoes)
     End Function
 
     Public Function CarregarDeXmlString(versoes As Versoes, xmlString As String) As Versoes

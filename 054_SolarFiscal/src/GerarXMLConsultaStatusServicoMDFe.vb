@@ -9,6 +9,7 @@ Imports MDFe.Classes.Informacoes.StatusServico
 Imports MDFe.Utils
 Imports MDFe.Utils.Configuracoes
 Imports MDFe.Utils.Flags
+Imports VersaoServico = MDFe.Utils.Flags.VersaoServico
 Imports MDFe.Servicos
 Imports MDFe.Servicos.StatusServicoMDFe
 Imports MDFe.Classes.Informacoes.Evento
@@ -65,8 +66,8 @@ Public Class GerarXMLConsultaStatusServicoMDFe
     ''' </summary>
     ''' <param name="versoes">Instância da classe Versoes</param>
     ''' <returns>String XML</returns>
-    Public Function ObterXmlString(ByVal versoes As MDFe.Classes.Versoes) As String
-        Return FuncoesXml.ClasseParaXmlString(Of MDFe.Classes.Versoes)(versoes)
+    Public Function ObterXmlString(ByVal versoes As Versoes) As String
+        Return FuncoesXml.ClasseParaXmlString(Of Versoes)(versoes)
     End Function
     ''' <summary>
     ''' Carrega os dados do objeto Versoes a partir de uma string XML.
@@ -74,11 +75,11 @@ Public Class GerarXMLConsultaStatusServicoMDFe
     ''' <param name="versoes">Instância da classe Versoes que será carregada com os valores do arquivo XML</param>
     ''' <param name="xmlString">String XML que será convertida para a classe</param>
     ''' <returns>Objeto Versoes carregado com os valores do arquivo XML</returns>
-    Public Function CarregarDeXmlString(ByVal versoes As MDFe.Classes.Versoes, ByVal xmlString As String) As MDFe.Classes.Versoes
+    Public Function CarregarDeXmlString(ByVal versoes As Versoes, ByVal xmlString As String) As Versoes
         ' Only the node named after the Versoes type is taken from the string before
         ' deserializing.
-        Dim xml = FuncoesXml.ObterNodeDeStringXml(GetType(MDFe.Classes.Versoes).Name, xmlString)
-        Return FuncoesXml.XmlStringParaClasse(Of MDFe.Classes.Versoes)(xml)
+        Dim xml = FuncoesXml.ObterNodeDeStringXml(GetType(Versoes).Name, xmlString)
+        Return FuncoesXml.XmlStringParaClasse(Of Versoes)(xml)
     End Function
     ''' <summary>
     ''' Carrega os dados do objeto Versoes a partir de um arquivo XML.
@@ -86,9 +87,9 @@ Public Class GerarXMLConsultaStatusServicoMDFe
     ''' <param name="versoes">Instância da classe Versoes que será carregada com os valores do arquivo XML</param>
     ''' <param name="arquivoXml">Nome do arquivo que será carregado</param>
     ''' <returns>Objeto Versoes carregado com os valores do arquivo XML</returns>
-    Public Function CarregarDeArquivoXml(ByVal versoes As MDFe.Classes.Versoes, ByVal arquivoXml As String) As MDFe.Classes.Versoes
-        Dim xml = FuncoesXml.ObterNodeDeArquivoXml(GetType(MDFe.Classes.Versoes).Name, arquivoXml)
-        Return FuncoesXml.XmlStringParaClasse(Of MDFe.Classes.Versoes)(xml)
+    Public Function CarregarDeArquivoXml(ByVal versoes As Versoes, ByVal arquivoXml As String) As Versoes
+        Dim xml = FuncoesXml.ObterNodeDeArquivoXml(GetType(Versoes).Name, arquivoXml)
+        Return FuncoesXml.XmlStringParaClasse(Of Versoes)(xml)
     End Function
 #End Region
 
@@ -157,7 +158,7 @@ Inicio:
 
         ArquivoVersaoP = PegarPastadeumArquivo_PATH(executavelUninfe) & ArquivoVersoesServicosUninfe
 
-        Dim VersoesXML = New MDFe.Classes.Versoes()
+        Dim VersoesXML = New Versoes()
 
         Dim Versoes = CarregarDeArquivoXml(VersoesXML, ArquivoVersaoP)
         Dim tipoAmb As TipoAmbiente

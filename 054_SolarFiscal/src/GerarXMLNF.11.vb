@@ -305,7 +305,7 @@ Tell:
         Dim cnpj As String
 
 
-        cnpj = Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.CGC, True, True)
+        cnpj = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.CGC, True, True)
 
 
         With emitente
@@ -317,9 +317,9 @@ Tell:
                 .CPF = cnpj
             End If
             ' Name and trade name are cut to at most 60 characters.
-            .xNome = Solar.Extencao.ExtencaoSolar.Left(Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.NEmpr.ToString, True, False), 60)
-            .xFant = Solar.Extencao.ExtencaoSolar.Left(Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Fant.ToString, True, False), 60)
-            .IE = Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.IE.ToString, True, True)
+            .xNome = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.Left(Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.NEmpr.ToString, True, False), 60)
+            .xFant = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.Left(Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Fant.ToString, True, False), 60)
+            .IE = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.IE.ToString, True, True)
             If Not cnaePrincipalDaEmpresa.Trim = "" Then
                 .CNAE = cnaePrincipalDaEmpresa.Trim
             End If
@@ -345,13 +345,13 @@ Tell:
         Dim cep As String = String.Empty
         Dim fone As String = String.Empty
 
-        logradouro = Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.End.ToString, True, False)
-        bairro = Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Bair.ToString, True, True)
+        logradouro = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.End.ToString, True, False)
+        bairro = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Bair.ToString, True, True)
         codCidade = DadosEmpresaLogada.CCid.ToString
-        nomeCidade = Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Cid.ToString, True, False)
+        nomeCidade = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Cid.ToString, True, False)
         uf = DadosEmpresaLogada.UF.ToString
-        cep = Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Cep.ToString, True, True)
-        fone = Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Fone.ToString, True, True)
+        cep = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Cep.ToString, True, True)
+        fone = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PreparaStringNFe(DadosEmpresaLogada.Fone.ToString, True, True)
 
 
         ' The phone is kept only when it has at least 8 characters and a positive numeric value.
@@ -363,7 +363,7 @@ Tell:
 
         ' Only a purely numeric piece of the street split on the comma becomes the number.
         ' Otherwise nro stays "SN".
-        Dim numeroBacana As String = Solar.Extencao.ExtencaoSolar.PegarParteDeUmaString(logradouro, ",").Trim()
+        Dim numeroBacana As String = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.PegarParteDeUmaString(logradouro, ",").Trim()
         If IsNumeric(numeroBacana) Then
             numero = numeroBacana
         End If
@@ -378,7 +378,7 @@ Tell:
             .cMun = codCidade
             .xMun = nomeCidade
 
-            .UF = Solar.Extencao.ExtencaoSolar.meuCUF(uf)
+            .UF = Extencoes_Solar.Solar.Extencao.ExtencaoSolar.meuCUF(uf)
             .CEP = cep
             If Not fone = "" Then
                 .fone = fone

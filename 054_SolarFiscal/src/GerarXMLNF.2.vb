@@ -449,7 +449,7 @@ Reinicio:
                         Me._nfe.infNFeSupl.urlChave = NFe.Utils.InformacoesSuplementares.ExtinfNFeSupl.ObterUrl(Me._nfe.infNFeSupl, c.CfgServico.tpAmb, c.CfgServico.cUF, CType(1, NFe.Utils.TipoUrlConsultaPublica), 400, 2)
                     End If
                 End If
-                Me._nfe = Solar.Fiscal.Buceta.NFe.Utils.Validacao.ExtNFe.Assina(Me._nfe, Nothing)
+                Me._nfe = NFe.Utils.NFe.ExtNFe.Assina(Me._nfe, Nothing)
                 If Me._nfe.infNFe.ide.Mod = 65 Then
                     ' On other versions, infNFeSupl is still Nothing at this point, so it is
                     ' created holding only the QR code.

@@ -1,508 +1,379 @@
 ''' <summary>
-''' The names under which screens hand a MetroMessageBox its picture and its buttons. Each
-''' enumeration carries the values of MetroMessageBoxIcon or MetroMessageBoxButtons and is marked
-''' as one or the other, so that the dialog reads it in either argument.
+''' The names under which screens hand a MetroMessageBox its picture, its buttons or its default
+''' button (MetroMessageBox.Tipo.Erro, .Botoes.OK, ...): each is a constant of MetroMessageBoxIcon,
+''' MetroMessageBoxButtons or MetroMessageBoxDefaultButton, which the dialog reads in either
+''' argument. An OK given where the default button goes leaves the buttons to the picture.
 ''' </summary>
 Partial Public Class MetroMessageBox
 
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum Botoes
-        OK = MetroMessageBoxButtons.OK
-        Warning = MetroMessageBoxButtons.OKWarning
-        BtnOK = MetroMessageBoxButtons.OK
-        OK_Apenas = MetroMessageBoxButtons.OK
-        YesNo = MetroMessageBoxButtons.YesNo
-        btnSim = MetroMessageBoxButtons.YesNo
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum Tipo
-        Erro = MetroMessageBoxIcon.[Error]
-        Critical = MetroMessageBoxIcon.[Error]
-        Vermelho = MetroMessageBoxIcon.[Error]
-        Exclamacao = MetroMessageBoxIcon.Warning
-        Errado = MetroMessageBoxIcon.[Error]
-        AvisoErro = MetroMessageBoxIcon.[Error]
-        Warning = MetroMessageBoxIcon.Warning
-        Aviso = MetroMessageBoxIcon.Warning
-        Atencao = MetroMessageBoxIcon.Warning
-        Alerta = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum Icones
-        Erro = MetroMessageBoxIcon.[Error]
-        Advertencia = MetroMessageBoxIcon.Warning
-        Alerta = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum MessageBoxButtons
-        OK = MetroMessageBoxButtons.OK
-        OKCancel = MetroMessageBoxButtons.OKCancel
-        Close = MetroMessageBoxButtons.OK
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TipoImagem
-        Erro = MetroMessageBoxIcon.[Error]
-        Cuidado = MetroMessageBoxIcon.Warning
-        Excluir = MetroMessageBoxIcon.[Error]
-        Exclamacao = MetroMessageBoxIcon.Warning
-        Informacao = MetroMessageBoxIcon.Information
-        Atencao = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum Buttons
-        _OK = MetroMessageBoxButtons.OK
-        Be_Gone = MetroMessageBoxButtons.OK
-        OK = MetroMessageBoxButtons.OK
-        Yes_No = MetroMessageBoxButtons.YesNo
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TipoMensagem
-        Erro = MetroMessageBoxIcon.[Error]
-        Informacao = MetroMessageBoxIcon.Information
-        Atencao = MetroMessageBoxIcon.Warning
-        Validacao = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum gIcons
-        erro = MetroMessageBoxIcon.[Error]
-        aviso = MetroMessageBoxIcon.Warning
-        interroga = MetroMessageBoxIcon.Question
-        ok = MetroMessageBoxIcon.Information
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum enuTipoBotao
-        OK_Apenas = MetroMessageBoxButtons.OK
-        Ok = MetroMessageBoxButtons.OK
-        OkErro = MetroMessageBoxButtons.OK_Error
-        YesNo = MetroMessageBoxButtons.YesNo
-        SIM_NAO = MetroMessageBoxButtons.YesNo
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum tipo_MsgBox
-        Exclamation = MetroMessageBoxIcon.Warning
-        Critical = MetroMessageBoxIcon.[Error]
-    End Enum
-
-    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
-    Public Enum EnumDefaultBoxes
-        _Ok = MetroMessageBoxDefaultButton.Button_1
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum MessageIcon
-        Erro = MetroMessageBoxIcon.[Error]
-        Advert = MetroMessageBoxIcon.Warning
-        iconError = MetroMessageBoxIcon.[Error]
-        Alerta = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum MsgType
-        Information = MetroMessageBoxIcon.Information
-        Erro = MetroMessageBoxIcon.[Error]
-        Quest = MetroMessageBoxIcon.Question
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum IconeX
-        _error = MetroMessageBoxIcon.[Error]
-        Aviso = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum Modes
-        danger = MetroMessageBoxIcon.[Error]
-        alert = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum Icone
-        Erro = MetroMessageBoxIcon.[Error]
-        Alerta = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum Tipo_De_Mensagem
-        Erro = MetroMessageBoxIcon.[Error]
-        InequivocoSucesso = MetroMessageBoxIcon.Success
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum MessageBoxStyle
-        ERRO = MetroMessageBoxIcon.[Error]
-        Check = MetroMessageBoxIcon.Success
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TipodeMensagem
-        Erro = MetroMessageBoxIcon.[Error]
-        Sucesso = MetroMessageBoxIcon.Success
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum InformationButtons
-        Warning = MetroMessageBoxIcon.Warning
-        Info = MetroMessageBoxIcon.Information
-        Question = MetroMessageBoxIcon.Question
-        Check = MetroMessageBoxIcon.Success
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum ButtonsEnum
-        OKCancel = MetroMessageBoxButtons.OKCancel
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TipoMsg
-        Erro = MetroMessageBoxIcon.[Error]
-        msgErro = MetroMessageBoxIcon.[Error]
-        Pergunta = MetroMessageBoxIcon.Question
-        Certo = MetroMessageBoxIcon.Success
-        Exclamação = MetroMessageBoxIcon.Warning
-        Atencao = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TypeIcon
-        Exclamation = MetroMessageBoxIcon.Warning
-        Question = MetroMessageBoxIcon.Question
-        [Error] = MetroMessageBoxIcon.[Error]
-        Information = MetroMessageBoxIcon.Information
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum eTipo
-        ERRO = MetroMessageBoxIcon.[Error]
-        ATENCAO = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum MessageBoxIcons
-        Err = MetroMessageBoxIcon.[Error]
-        [Error] = MetroMessageBoxIcon.[Error]
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TipoMessagem
-        Cuidado = MetroMessageBoxIcon.Warning
-        Erro = MetroMessageBoxIcon.[Error]
-        Sim_Nao = MetroMessageBoxIcon.Question
-        Sucesso = MetroMessageBoxIcon.Success
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum Imagens
-        Atencao = MetroMessageBoxIcon.Warning
-        Pergunta = MetroMessageBoxIcon.Question
-        Erro = MetroMessageBoxIcon.[Error]
-        Informacao = MetroMessageBoxIcon.Information
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum MessageBoxType
-        [Error] = MetroMessageBoxIcon.[Error]
-        Warning = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum msgIcon
-        Erro = MetroMessageBoxIcon.[Error]
-        Informacao = MetroMessageBoxIcon.Information
-    End Enum
-
-    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
-    Public Enum TipoBotoes
-        Padrao = MetroMessageBoxDefaultButton.Button_1
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum ImageIcon
-        Error_Icon = MetroMessageBoxIcon.[Error]
-        Info_Icon = MetroMessageBoxIcon.Information
-        Ok_Icon = MetroMessageBoxIcon.Information
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum MsgBoxBtns
-        YesNo = MetroMessageBoxButtons.YesNo
-        Alerta = MetroMessageBoxButtons.OKWarning
-        Erro = MetroMessageBoxButtons.OK_Error
-        Ok = MetroMessageBoxButtons.OK
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum MessageIcons
-        Erro = MetroMessageBoxIcon.[Error]
-        Falha = MetroMessageBoxIcon.[Error]
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum caixas
-        Asterisco = MetroMessageBoxIcon.Information
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum enmTipoDialogo
-        OK = MetroMessageBoxIcon.Information
-        USUARIO_SENHA = MetroMessageBoxIcon.[Error]
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum EnumTypes
-        ErrorBox = MetroMessageBoxIcon.[Error]
-        WarningBox = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum enuTipoMB
-        DE_ERRO = MetroMessageBoxIcon.[Error]
-        SEM_PERGUNTA = MetroMessageBoxIcon.Information
-        COM_PERGUNTA = MetroMessageBoxIcon.Question
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TypeMsg
-        Erro = MetroMessageBoxIcon.[Error]
-        Alerta = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum typeMessage
-        ErrorI = MetroMessageBoxIcon.[Error]
-        Information = MetroMessageBoxIcon.Information
-        Question = MetroMessageBoxIcon.Question
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum enumTipoBotao
-        btnMsgBox_OK = MetroMessageBoxButtons.OK
-        btnMsgBox_YesNo = MetroMessageBoxButtons.YesNo
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum enumTipoMsg
-        msgERRO = MetroMessageBoxIcon.[Error]
-        msgAviso = MetroMessageBoxIcon.Warning
-        msgTerminar = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum enmButton
-        OK = MetroMessageBoxButtons.OK
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum BalloonType
-        Error_ = MetroMessageBoxIcon.[Error]
-        Warning_ = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum Icons
-        Erro = MetroMessageBoxIcon.[Error]
-        [error] = MetroMessageBoxIcon.[Error]
-        info = MetroMessageBoxIcon.Information
-        Question = MetroMessageBoxIcon.Question
-        Alerta = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum EnmTipoMessageBox
-        Ok = MetroMessageBoxButtons.OK
-        YesNo = MetroMessageBoxButtons.YesNo
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum MessageType
-        [Error] = MetroMessageBoxIcon.[Error]
-        Warning = MetroMessageBoxIcon.Warning
-        Perguntar = MetroMessageBoxIcon.Question
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum TipoBoxType
-        Ok = MetroMessageBoxButtons.OK
-        YesNo = MetroMessageBoxButtons.YesNo
-        Erro = MetroMessageBoxButtons.OK_Error
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum Type
-        OK = MetroMessageBoxButtons.OK
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum Icones2
-        Erro = MetroMessageBoxIcon.[Error]
-        Warning = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
-    Public Enum Buttons2
-        btOK = MetroMessageBoxDefaultButton.Button_1
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum enOpCaixaDial
-        CxDialOkOpcaoSim = MetroMessageBoxButtons.YesNo
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum enTipoModal
-        Erro = MetroMessageBoxIcon.[Error]
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum Botao
-        OK = MetroMessageBoxButtons.OK
-    End Enum
-
-    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
-    Public Enum C__MMB_BOTOES
-        MMB_OK = MetroMessageBoxDefaultButton.Button_1
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum amTipo
-        Aviso = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum _enuButtons
-        OK = MetroMessageBoxButtons.OK
-        RepetirCancelar = MetroMessageBoxButtons.OKCancel
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum _enuImage
-        Erro = MetroMessageBoxIcon.[Error]
-    End Enum
-
-    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
-    Public Enum TipoButton
-        Ok = MetroMessageBoxDefaultButton.Button_1
-    End Enum
-
-    ''' <summary>The buttons to show (values of MetroMessageBoxButtons).</summary>
-    <BotoesDoDialogo>
-    Public Enum DialogButtonActivate
-        iconButtonYesNo = MetroMessageBoxButtons.YesNo
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TipoIcone
-        Atencao = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum BoxStyle
-        AlertDanger = MetroMessageBoxIcon.[Error]
-        Alert = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The default button: the first one; the buttons go with the picture.</summary>
-    Public Enum BoxButtons
-        [Default] = MetroMessageBoxDefaultButton.Button_1
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TipoCorMensagem
-        Erro = MetroMessageBoxIcon.[Error]
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum MessageBoxIcon
-        Close = MetroMessageBoxIcon.[Error]
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum e_imagem
-        Alerta = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum enumIcone
-        Aviso = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum enumTypeMessageBox
-        Exclamation = MetroMessageBoxIcon.Warning
-    End Enum
-
-    ''' <summary>The picture to show (values of MetroMessageBoxIcon).</summary>
-    <ImagemDoDialogo>
-    Public Enum TipoMessagen
-        Aviso = MetroMessageBoxIcon.Warning
-    End Enum
+    Public NotInheritable Class Botoes
+        Public Const OK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const Warning As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const BtnOK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const OK_Apenas As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const YesNo As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+        Public Const btnSim As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+    End Class
+
+    Public NotInheritable Class Tipo
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Critical As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Vermelho As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Exclamacao As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Errado As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const AvisoErro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Warning As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Aviso As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Atencao As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class Icones
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Advertencia As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class MessageBoxButtons
+        Public Const OK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const OKCancel As MetroMessageBoxButtons = MetroMessageBoxButtons.OKCancel
+        Public Const Close As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+    End Class
+
+    Public NotInheritable Class TipoImagem
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Cuidado As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Excluir As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+        Public Const Exclamacao As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Informacao As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+        Public Const Atencao As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class Buttons
+        Public Const _OK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const Be_Gone As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const OK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const Yes_No As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+    End Class
+
+    Public NotInheritable Class TipoMensagem
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Informacao As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+        Public Const Atencao As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Validacao As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class gIcons
+        Public Const erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const aviso As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const interroga As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+        Public Const ok As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+    End Class
+
+    Public NotInheritable Class enuTipoBotao
+        Public Const OK_Apenas As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const Ok As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const OkErro As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const YesNo As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+        Public Const SIM_NAO As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+    End Class
+
+    Public NotInheritable Class tipo_MsgBox
+        Public Const Exclamation As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Critical As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Class
+
+    Public NotInheritable Class EnumDefaultBoxes
+        Public Const _Ok As MetroMessageBoxDefaultButton = MetroMessageBoxDefaultButton.Button_1
+    End Class
+
+    Public NotInheritable Class MessageIcon
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Advert As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const iconError As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class MsgType
+        Public Const Information As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Quest As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+    End Class
+
+    Public NotInheritable Class IconeX
+        Public Const _error As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Aviso As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class Modes
+        Public Const danger As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const alert As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class Icone
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class Tipo_De_Mensagem
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const InequivocoSucesso As MetroMessageBoxIcon = MetroMessageBoxIcon.Success
+    End Class
+
+    Public NotInheritable Class MessageBoxStyle
+        Public Const ERRO As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Check As MetroMessageBoxIcon = MetroMessageBoxIcon.Success
+    End Class
+
+    Public NotInheritable Class TipodeMensagem
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Sucesso As MetroMessageBoxIcon = MetroMessageBoxIcon.Success
+    End Class
+
+    Public NotInheritable Class InformationButtons
+        Public Const Warning As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Info As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+        Public Const Question As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+        Public Const Check As MetroMessageBoxIcon = MetroMessageBoxIcon.Success
+    End Class
+
+    Public NotInheritable Class ButtonsEnum
+        Public Const OKCancel As MetroMessageBoxButtons = MetroMessageBoxButtons.OKCancel
+    End Class
+
+    Public NotInheritable Class TipoMsg
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const msgErro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Pergunta As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+        Public Const Certo As MetroMessageBoxIcon = MetroMessageBoxIcon.Success
+        Public Const Exclamação As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Atencao As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class TypeIcon
+        Public Const Exclamation As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Question As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+        Public Const [Error] As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Information As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+    End Class
+
+    Public NotInheritable Class eTipo
+        Public Const ERRO As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const ATENCAO As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class MessageBoxIcons
+        Public Const Err As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const [Error] As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Class
+
+    Public NotInheritable Class TipoMessagem
+        Public Const Cuidado As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Sim_Nao As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+        Public Const Sucesso As MetroMessageBoxIcon = MetroMessageBoxIcon.Success
+    End Class
+
+    Public NotInheritable Class Imagens
+        Public Const Atencao As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Pergunta As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Informacao As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+    End Class
+
+    Public NotInheritable Class MessageBoxType
+        Public Const [Error] As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Warning As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class msgIcon
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Informacao As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+    End Class
+
+    Public NotInheritable Class TipoBotoes
+        Public Const Padrao As MetroMessageBoxDefaultButton = MetroMessageBoxDefaultButton.Button_1
+    End Class
+
+    Public NotInheritable Class ImageIcon
+        Public Const Error_Icon As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Info_Icon As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+        Public Const Ok_Icon As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+    End Class
+
+    Public NotInheritable Class MsgBoxBtns
+        Public Const YesNo As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+        Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Ok As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+    End Class
+
+    Public NotInheritable Class MessageIcons
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Falha As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Class
+
+    Public NotInheritable Class caixas
+        Public Const Asterisco As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+    End Class
+
+    Public NotInheritable Class enmTipoDialogo
+        Public Const OK As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+        Public Const USUARIO_SENHA As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Class
+
+    Public NotInheritable Class EnumTypes
+        Public Const ErrorBox As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const WarningBox As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class enuTipoMB
+        Public Const DE_ERRO As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const SEM_PERGUNTA As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+        Public Const COM_PERGUNTA As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+    End Class
+
+    Public NotInheritable Class TypeMsg
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class typeMessage
+        Public Const ErrorI As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Information As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+        Public Const Question As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+    End Class
+
+    Public NotInheritable Class enumTipoBotao
+        Public Const btnMsgBox_OK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const btnMsgBox_YesNo As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+    End Class
+
+    Public NotInheritable Class enumTipoMsg
+        Public Const msgERRO As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const msgAviso As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const msgTerminar As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class enmButton
+        Public Const OK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+    End Class
+
+    Public NotInheritable Class BalloonType
+        Public Const Error_ As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Warning_ As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class Icons
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const [error] As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const info As MetroMessageBoxIcon = MetroMessageBoxIcon.Information
+        Public Const Question As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+        Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class EnmTipoMessageBox
+        Public Const Ok As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const YesNo As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+    End Class
+
+    Public NotInheritable Class MessageType
+        Public Const [Error] As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Warning As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Perguntar As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
+    End Class
+
+    Public NotInheritable Class TipoBoxType
+        Public Const Ok As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const YesNo As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Class
+
+    Public NotInheritable Class Type
+        Public Const OK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+    End Class
+
+    Public NotInheritable Class Icones2
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Warning As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class Buttons2
+        Public Const btOK As MetroMessageBoxDefaultButton = MetroMessageBoxDefaultButton.Button_1
+    End Class
+
+    Public NotInheritable Class enOpCaixaDial
+        Public Const CxDialOkOpcaoSim As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+    End Class
+
+    Public NotInheritable Class enTipoModal
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Class
+
+    Public NotInheritable Class Botao
+        Public Const OK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+    End Class
+
+    Public NotInheritable Class C__MMB_BOTOES
+        Public Const MMB_OK As MetroMessageBoxDefaultButton = MetroMessageBoxDefaultButton.Button_1
+    End Class
+
+    Public NotInheritable Class amTipo
+        Public Const Aviso As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class _enuButtons
+        Public Const OK As MetroMessageBoxButtons = MetroMessageBoxButtons.OK
+        Public Const RepetirCancelar As MetroMessageBoxButtons = MetroMessageBoxButtons.OKCancel
+    End Class
+
+    Public NotInheritable Class _enuImage
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Class
+
+    Public NotInheritable Class TipoButton
+        Public Const Ok As MetroMessageBoxDefaultButton = MetroMessageBoxDefaultButton.Button_1
+    End Class
+
+    Public NotInheritable Class DialogButtonActivate
+        Public Const iconButtonYesNo As MetroMessageBoxButtons = MetroMessageBoxButtons.YesNo
+    End Class
+
+    Public NotInheritable Class TipoIcone
+        Public Const Atencao As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class BoxStyle
+        Public Const AlertDanger As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+        Public Const Alert As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class BoxButtons
+        Public Const [Default] As MetroMessageBoxDefaultButton = MetroMessageBoxDefaultButton.Button_1
+    End Class
+
+    Public NotInheritable Class TipoCorMensagem
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Class
+
+    Public NotInheritable Class MessageBoxIcon
+        Public Const Close As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Class
+
+    Public NotInheritable Class e_imagem
+        Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class enumIcone
+        Public Const Aviso As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class enumTypeMessageBox
+        Public Const Exclamation As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
+
+    Public NotInheritable Class TipoMessagen
+        Public Const Aviso As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+    End Class
 
 End Class

@@ -22,9 +22,7 @@ Public Class MetroMessageBox
     ''' another value shows no picture; left out, 1. botaoPadrao is the button, counted from 0 in
     ''' the order Yes/OK, No, third, that starts focused. Either of the two may instead be a
     ''' MetroMessageBoxIcon, a MetroMessageBoxButtons or a MetroMessageBoxDefaultButton, in either
-    ''' order, or a value of an enumeration marked ImagemDoDialogo or BotoesDoDialogo, which reads
-    ''' as the first or the second of those; buttons given without a picture show the picture of
-    ''' their own value as a type code.
+    ''' order; buttons given without a picture show the picture of their own value as a type code.
     ''' textoBotaoNao and textoBotaoSim replace the captions of No and Yes; textoBotaoOutro adds a
     ''' third button that answers Cancel. sempreNaFrente keeps the dialog above every other window.
     ''' pedirConfirmacao shows four letters to be typed before answering; unless the answer is No,
@@ -44,9 +42,9 @@ Public Class MetroMessageBox
         Dim valores As Object() = {tipo, botaoPadrao}
         For i As Integer = 0 To 1
             Dim valor As Object = valores(i)
-            If TypeOf valor Is MetroMessageBoxButtons OrElse Marcado(valor, GetType(BotoesDoDialogoAttribute)) Then
-                botoes = CType(CInt(valor), MetroMessageBoxButtons)
-            ElseIf TypeOf valor Is MetroMessageBoxIcon OrElse Marcado(valor, GetType(ImagemDoDialogoAttribute)) Then
+            If TypeOf valor Is MetroMessageBoxButtons Then
+                botoes = CType(valor, MetroMessageBoxButtons)
+            ElseIf TypeOf valor Is MetroMessageBoxIcon Then
                 icone = CInt(valor)
             ElseIf TypeOf valor Is MetroMessageBoxDefaultButton Then
                 padrao = CInt(valor)
@@ -62,11 +60,6 @@ Public Class MetroMessageBox
         _pedirConfirmacao = pedirConfirmacao
         Montar(titulo, texto, icone.Value, botoes.Value, padrao, textoBotaoNao, textoBotaoSim, sempreNaFrente, textoBotaoOutro)
     End Sub
-
-    ''' <summary>Whether valor is a value of an enumeration marked with the attribute marca.</summary>
-    Private Shared Function Marcado(valor As Object, marca As System.Type) As Boolean
-        Return TypeOf valor Is [Enum] AndAlso valor.GetType().IsDefined(marca, False)
-    End Function
 
     Private Sub Montar(titulo As String, texto As String, tipo As Integer, botoes As MetroMessageBoxButtons,
                        botaoPadrao As Integer, textoBotaoNao As String, textoBotaoSim As String,

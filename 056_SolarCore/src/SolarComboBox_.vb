@@ -40,7 +40,9 @@ Partial Public Class SolarComboBox_
     Public Property FontSize As MetroTextBoxSize
 
     Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
-        If CInt(MEUBloqueiaDigitacao) <> 0 AndAlso Not Char.IsControl(e.KeyChar) Then e.Handled = True
+        ' A list-only box already takes no text (a letter picks an item); an editable one is held to its list.
+        If CInt(MEUBloqueiaDigitacao) <> 0 AndAlso DropDownStyle <> ComboBoxStyle.DropDownList AndAlso
+           Not Char.IsControl(e.KeyChar) Then e.Handled = True
         MyBase.OnKeyPress(e)
 
         If e.KeyChar = ChrW(Keys.Return) AndAlso Not DroppedDown Then

@@ -74,6 +74,8 @@ Partial Public Class SolarTextBox_
         CNPJCPF = 4
         CEP_8_digitos = 4
         ZeroFill = 4
+        MEUCPF = 4
+        MEUCNPJ = 4
         Numerico4 = 4
         Numerico6 = 4
         SomenteNumeros = 4
@@ -183,6 +185,7 @@ Partial Public Class SolarTextBox_
         PrimeiraMaiuscula = 6
         Ref = 6
         Textos_e_Outros = 6
+        MEUINSCRICAOESTADUAL = 6
         CampoTodos = 6
         Text = 6
         Grande = 6

@@ -14,7 +14,8 @@ Imports CTe.Classes.Servicos.Recepcao
 Imports CTe.Classes.Servicos.Recepcao.Retorno
 Imports CTe.Servicos.EnviarCte
 Imports DFe.Utils
-Imports Extencoes_Calrato.Calrato.Extencao
+Imports Extencoes_Solar.Solar.Extencao
+Imports FuncoesXml = Solar.Fiscal.FuncoesXml
 Imports System.Xml.Serialization
 
 Namespace Global.Calrato.Fiscal
@@ -204,9 +205,9 @@ Public Class GerarXMLCTe
             Dim stream As IO.MemoryStream
 
             If isUTF8 Then
-                stream = Extencoes_Calrato.Calrato.Extencao.Funcoes.funcoes.StringXmlToStreamUTF8(Conteudo)
+                stream = Extencoes_Solar.Solar.Extencao.Funcoes.funcoes.StringXmlToStreamUTF8(Conteudo)
             Else
-                stream = Extencoes_Calrato.Calrato.Extencao.Funcoes.funcoes.StringXmlToStream(Conteudo)
+                stream = Extencoes_Solar.Solar.Extencao.Funcoes.funcoes.StringXmlToStream(Conteudo)
             End If
 
             'O arquivo não é gerado para o UNINFe, e sim para outro local
@@ -215,7 +216,7 @@ Public Class GerarXMLCTe
             n.Load(stream)
             n.Save(pasta & "\" & Arquivo)
         Catch ex As Exception
-            frmModalGlobal = New Calrato.Core.MetroMessageBox("Erro!", ex.Message, Calrato.Core.MetroMessageBoxButtons.OK, Calrato.Core.MetroMessageBoxIcon.Error, "", "", False, False, "")
+            frmModalGlobal = New Solar.Core.MetroMessageBox("Erro!", ex.Message, Solar.Core.MetroMessageBoxButtons.OK, Solar.Core.MetroMessageBoxIcon.Error, "", "", False, False, "")
             frmModalGlobal.ShowDialog()
         End Try
 
@@ -643,7 +644,7 @@ TentaNovamense:
                                             ' access key. For 204, or when no key is found, the
                                             ' key built in this method is consulted.
                                             If retornoRecibo.protCTe(0).infProt.xMotivo.Contains("[chCTe") AndAlso retornoRecibo.protCTe(0).infProt.cStat = 539 Then
-                                                chaveConsulta = ExtencaoCalrato.Left(PegarParteDeUmaString(retornoRecibo.protCTe(0).infProt.xMotivo.Trim, "[chCTe").Replace("[chCTe: ", ""), 44)
+                                                chaveConsulta = ExtencaoSolar.Left(PegarParteDeUmaString(retornoRecibo.protCTe(0).infProt.xMotivo.Trim, "[chCTe").Replace("[chCTe: ", ""), 44)
                                             End If
                                         End If
                                     End If
@@ -1093,7 +1094,7 @@ TentaNovamense:
                                     Case "204"
                                         nProt = ""
                                         chave = retorno.RetConsReciCTe.protCTe(0).infProt.chCTe
-                                        strChaveCorrigido = pegaNUmerodeumaString(ExtencaoCalrato.Left(xMotivo, 58).ToString)
+                                        strChaveCorrigido = pegaNUmerodeumaString(ExtencaoSolar.Left(xMotivo, 58).ToString)
 
                                         'Consulta protocolo
                                         Dim servConsultaProtocolo = New CTe.Servicos.ConsultaProtocolo.ConsultaProtcoloServico
@@ -1287,7 +1288,7 @@ TentaNovamense:
                         ' cleanup at the start deletes every *-sit.xml there, so the file used
                         ' here must have been written during this run.
                         Dim arquivoSit As String = dt_uninfeEmpresaSelecionada.Rows(0).Item("PastaXmlRetorno").ToString & "\" & chv.chave & "-sit.xml"
-                        Dim protCTeXml As String = Extencoes_Calrato.Calrato.Extencao.Funcoes.funcoes.ExtrairParteXML("protCTe", arquivoSit, "", True)
+                        Dim protCTeXml As String = Extencoes_Solar.Solar.Extencao.Funcoes.funcoes.ExtrairParteXML("protCTe", arquivoSit, "", True)
                         ' Only this exact versao and namespace text is removed so the fragment
                         ' deserializes as a standalone protCTe. Any other attribute order, spacing
                         ' or version value stays in place.
@@ -1481,7 +1482,7 @@ proximo:
                     Dim objLote = CarregarDeRetXLAssincrono(valor, nomeArquivoRetornoAutorizacao)
 
                     Try
-                        Dim doc = Extencoes_Calrato.Calrato.Extencao.Funcoes.funcoes.ExtrairParteXML("protCTe", nomeArquivoRetornoAutorizacao, nomeArquivoRetornoAutorizacao, False)
+                        Dim doc = Extencoes_Solar.Solar.Extencao.Funcoes.funcoes.ExtrairParteXML("protCTe", nomeArquivoRetornoAutorizacao, nomeArquivoRetornoAutorizacao, False)
                         Dim prot As New CTe.Classes.Protocolo.protCTe
                         Dim casa = FuncoesXml.ObterNodeDeArquivoXml(GetType(CTe.Classes.Protocolo.protCTe).Name, nomeArquivoRetornoAutorizacao)
                         ' Same stripping of the exact versao and namespace text so the fragment
