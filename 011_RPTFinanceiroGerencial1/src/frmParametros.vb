@@ -305,14 +305,14 @@ Public Class frmParametros
             ' Recebe todas as contas pagas atraves do filtro aplicado no relatório
             dtPagas = Nothing
             _ObterrelacaoContasPagas = New Global.Financeiro.BLL.ObterrelacaoContasPagasBo
-            dtPagas = _ObterrelacaoContasPagas.ObterrelacaoContasPagas(0, "", "", dtIni.Value, dtFim.Value, Conta, "", "", Nothing, Nothing, Nothing, 0, "0", "0", "", "", "0", 0, Fitro, 0, Nothing, 0, "")
+            dtPagas = _ObterrelacaoContasPagas.ObterrelacaoContasPagas(0, "", "", dtIni.Value, dtFim.Value, Conta, "", "", Nothing, Nothing, Nothing, 0, "0", "0", "", "", "", 0, Fitro, 0, Nothing, 0, "")
             MerPagas = ExtencaoSolar.ConvertDataTableParaDataView(dtPagas)
 
             ' Recebe todas as contas recebidas atraves do filtro aplicado no relatório
 
             dtRecebidas = Nothing
             _ObterrelacaoContasRecebidas = New Global.Financeiro.BLL.ObterrelacaoContasRecebidasBo
-            dtRecebidas = _ObterrelacaoContasRecebidas.ObterrelacaoContasRecebidas(0, "", "", dtIni.Value, dtFim.Value, Conta, "", "", Nothing, Nothing, Nothing, 0, "0", "0", "", "", "0", 0, Fitro, 0, Nothing, 0, "")
+            dtRecebidas = _ObterrelacaoContasRecebidas.ObterrelacaoContasRecebidas(0, "", "", dtIni.Value, dtFim.Value, Conta, "", "", Nothing, Nothing, Nothing, 0, "0", "0", "", "", "", 0, Fitro, 0, Nothing, 0, "")
             MerRecebidas = ExtencaoSolar.ConvertDataTableParaDataView(dtRecebidas)
 
             'SET CAMPOS transação nas contas gerenciais..
