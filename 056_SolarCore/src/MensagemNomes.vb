@@ -11,14 +11,6 @@ Namespace MsgBoxButton
     End Module
 End Namespace
 
-Namespace Funcoes
-Namespace TiposDeCores
-    Public Module TiposDeCoresNomes
-        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
-    End Module
-End Namespace
-End Namespace
-
 Namespace MetroButtons
     Public Module MetroButtonsNomes
         Public Const OK As MetroMessageBoxDefaultButton = MetroMessageBoxDefaultButton.Button_1
@@ -257,6 +249,15 @@ Namespace MsgType
         Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
         Public Const confirm As MetroMessageBoxIcon = MetroMessageBoxIcon.Question
     End Module
+End Namespace
+
+Namespace TMENS
+Namespace Tipo
+    Public Module TipoNomes
+        Public Const Alerta As MetroMessageBoxIcon = MetroMessageBoxIcon.Warning
+        Public Const Erro As MetroMessageBoxIcon = MetroMessageBoxIcon.[Error]
+    End Module
+End Namespace
 End Namespace
 
 Namespace MetroIcone

@@ -14,20 +14,12 @@ Imports System.Text
 Partial Public Class SolarTextBox_
     Inherits TextBox
 
-    Private _tipoDeCampo As TipoCampo = TipoCampo.Texto
     Private _waterMarkText As String = ""
     Private _waterMarkColor As Color = Color.Gray
     Private _marcaDagua As Label
 
     ''' <summary>The kind of value that the box holds.</summary>
-    Public Property MEUTipodeCampo As TipoCampo
-        Get
-            Return _tipoDeCampo
-        End Get
-        Set(value As TipoCampo)
-            _tipoDeCampo = value
-        End Set
-    End Property
+    Public Property MEUTipodeCampo As TipoCampo = TipoCampo.Texto
 
     ''' <summary>Decimal places of a number shown in the box.</summary>
     Public Property MEUDecimais As Integer = 2
@@ -94,7 +86,7 @@ Partial Public Class SolarTextBox_
     ''' <summary>The kind of the box as the plain value of MEUTipodeCampo (see TipoCampo).</summary>
     Private ReadOnly Property Tipo As Integer
         Get
-            Return CInt(_tipoDeCampo)
+            Return CInt(MEUTipodeCampo)
         End Get
     End Property
 
