@@ -106,7 +106,7 @@ Public Class GerarXMLConsultaCte
 
 
         Catch ex As Exception
-            frmModalGlobal = New Solar.Core.MetroMessageBox("Erro!", ex.Message, Solar.Core.MessageBoxButtons.OK, 0, "", "", False, False, "")
+            frmModalGlobal = New Solar.Core.MetroMessageBox("Erro!", ex.Message, Solar.Core.MetroMessageBoxButtons.OK, 0, "", "", False, False, "")
             frmModalGlobal.ShowDialog()
         End Try
 
@@ -442,7 +442,7 @@ Public Class GerarXMLConsultaCte
 
             ' Every failure, including those thrown on purpose above, ends here; the caller sees
             ' only False.
-            frmModalGlobal = New Solar.Core.MetroMessageBox("Erro!", ex.Message, Solar.Core.MessageBoxButtons.OK, 0, "", "", False, False, "")
+            frmModalGlobal = New Solar.Core.MetroMessageBox("Erro!", ex.Message, Solar.Core.MetroMessageBoxButtons.OK, 0, "", "", False, False, "")
             frmModalGlobal.ShowDialog()
 
 

@@ -195,13 +195,13 @@ Partial Public Class GerarXMLNF
                 End If
             Catch ex As ObterCodigoIBGEExceprions
                 If Not ocultarMensagem Then
-                    frmModalGlobal = New Solar.Core.MetroMessageBox("Erro Dados IBGE", "Problemas em Carregar Dados do IBGE", Solar.Core.MetroMessageBox.Type.OK, Solar.Core.MetroMessageBox.ModalType.Animate, "", "", False, False, "")
+                    frmModalGlobal = New Solar.Core.MetroMessageBox("Erro Dados IBGE", "Problemas em Carregar Dados do IBGE", Solar.Core.MetroMessageBox.Type.OK, 0, "", "", False, False, "")
                     frmModalGlobal.ShowDialog()
                 End If
             End Try
         Catch ex As Exception
             If Not ocultarMensagem Then
-                frmModalGlobal = New Solar.Core.MetroMessageBox("Erro Dados IBGE", ex.Message, Solar.Core.MetroMessageBox.Type.OK, Solar.Core.MetroMessageBox.ModalType.Animate, "", "", False, False, "")
+                frmModalGlobal = New Solar.Core.MetroMessageBox("Erro Dados IBGE", ex.Message, Solar.Core.MetroMessageBox.Type.OK, 0, "", "", False, False, "")
                 frmModalGlobal.ShowDialog()
             End If
         End Try
@@ -228,7 +228,7 @@ Tell:
         If Val(simplesNacional) <> 1 AndAlso Val(simplesNacional) <> 3 AndAlso Val(simplesNacional) <> 2 Then
 
             frmModalGlobal = New Solar.Core.MetroMessageBox("Não definido o Regime de tributação no campo PrefixoNFe da Tabela KEY_EMPRESA !", _
-                                           "Os Valores permitidos neste campo são 1-no caso da empresa ser optante pelo simples nacional ou 3-no caso de regime normal.", Solar.Core.MetroMessageBox.Type.OK, Solar.Core.MetroMessageBox.ModalType.Animate, "", "", False, False, "")
+                                           "Os Valores permitidos neste campo são 1-no caso da empresa ser optante pelo simples nacional ou 3-no caso de regime normal.", Solar.Core.MetroMessageBox.Type.OK, 0, "", "", False, False, "")
             frmModalGlobal.ShowDialog()
 
 
@@ -280,7 +280,7 @@ Tell:
                 'Atualiza parametro local
                 DadosEmpresaLogada.PrefixoNFe = simplesNacional
                 frmModalGlobal = New Solar.Core.MetroMessageBox("Alterações Concluídas.", _
-                                                                "Recomendamos assim que terminar a emissão desta nota que FECHE o SISTEMA e o abra novamente para que as novas configurações se tornem definitivas.", Solar.Core.MetroMessageBox.Type.OK, Solar.Core.MetroMessageBox.ModalType.Animate, "", "", False, False, "")
+                                                                "Recomendamos assim que terminar a emissão desta nota que FECHE o SISTEMA e o abra novamente para que as novas configurações se tornem definitivas.", Solar.Core.MetroMessageBox.Type.OK, 0, "", "", False, False, "")
                 frmModalGlobal.ShowDialog()
                 'Fechar conexção e liberar memoria
                 _IncluirKey_Empresa = Nothing

@@ -79,7 +79,7 @@ Public Class GerarXML_CartadeCorrecaoCTe
             xmlDoc.Save(pasta & "\" & Arquivo)
 
         Catch ex As Exception
-            frmModalGlobal = New Solar.Core.MetroMessageBox("Erro!", ex.Message, 2, Solar.Core.Funcoes.TiposDeCores.Erro, "", "", False, False, "")
+            frmModalGlobal = New Solar.Core.MetroMessageBox("Erro!", ex.Message, 2, 0, "", "", False, False, "")
             frmModalGlobal.ShowDialog()
         End Try
     End Sub
