@@ -5,11 +5,13 @@ Public Class frmFichaPessoa
     Public Shared MotivoBloqueio As String
     Dim frmModalGlobal As New Form
     Dim oFormLiberacao As frmPedidoLiberacao
-    Public dtConfigGeral As DataTable
-    Public _pathApp, LinhaConexao As String
-    Public usuario As Loguin.Entidades.Key_Usuario
-    Public DadosEmpresaLogada As Key.Entidades.Key_Empresa
-    Public executavelUninfe As String
+    ' Class-level, as the other fields handed in are: the main menu sets them on the class, and
+    ' the register of people on the sheet it opens.
+    Public Shared dtConfigGeral As DataTable
+    Public Shared _pathApp, LinhaConexao As String
+    Public Shared usuario As Loguin.Entidades.Key_Usuario
+    Public Shared DadosEmpresaLogada As Key.Entidades.Key_Empresa
+    Public Shared executavelUninfe As String
     Public Shared LIBERADO As Boolean = False
     Public Shared dtPessoa As DataTable
     Public Shared dtEmail As New DataTable

@@ -352,7 +352,7 @@ Public Class frmPrint
             End If
 
             emailUD = New EmailUnidanfe.BLL.emailExt
-            emailUD.DadosEmpresaLogada() = DadosEmpresaLogada
+            emailUD.DadosEmpresaLogada = DadosEmpresaLogada
             emailUD.executavelUninfe = executavelUninfe
             emailUD.EmailRemetente = txtRemetente.Text
 
@@ -407,12 +407,12 @@ Public Class frmPrint
 
         Catch ex As Exception
             frmModalGlobal = New MetroMessageBox("Erro ao processar o email.", _
-                                                 ex.Message, Solar.Core.MsgBoxStyle.Exclamation, 0, "", "", False, False, "")
+                                                 ex.Message, Solar.Core.MetroMessageBoxIcon.Exclamation, 0, "", "", False, False, "")
             frmModalGlobal.ShowDialog()
         Finally
             If ok Then
                 frmModalGlobal = New MetroMessageBox("Tudo parece estar OK.", _
-                                                     "Seu email parece ter sido enviado com Sucesso.", Solar.Core.MsgBoxStyle.InformationOk, 0, "", "", False, False, "")
+                                                     "Seu email parece ter sido enviado com Sucesso.", Solar.Core.MetroMessageBoxIcon.Information, 0, "", "", False, False, "")
                 frmModalGlobal.ShowDialog()
             End If
         End Try
@@ -564,7 +564,7 @@ Public Class frmPrint
         If frmModalGlobalImput.Text.Trim <> "" Then
             txtRemetente.Text = frmModalGlobalImput.Text.Trim
             If Not ValidaEmail(txtRemetente.Text.ToString.Trim) Then
-                frmModalGlobal = New MetroMessageBox("Dados incorretos !!!.", "Este não é um email Válido.", Solar.Core.MsgBoxStyle.Exclamation, 0, "", "", False, False, "")
+                frmModalGlobal = New MetroMessageBox("Dados incorretos !!!.", "Este não é um email Válido.", Solar.Core.MetroMessageBoxIcon.Exclamation, 0, "", "", False, False, "")
                 frmModalGlobal.ShowDialog()
                 Exit Sub
             End If
@@ -576,7 +576,7 @@ Public Class frmPrint
             txtNomeRemetente.Text = frmModalGlobalImput.Text.Trim
         Else
             If txtNomeRemetente.Text.Trim = "" Then
-                frmModalGlobal = New MetroMessageBox("O sistema decidirá por você !!!.", "Você poderia ter digitado neste campo SEU NOME." & vbNewLine & "O sistema atribuirá o nome : " & nomeRemetente, Solar.Core.MsgBoxStyle.Critical, 0, "", "", False, False, "")
+                frmModalGlobal = New MetroMessageBox("O sistema decidirá por você !!!.", "Você poderia ter digitado neste campo SEU NOME." & vbNewLine & "O sistema atribuirá o nome : " & nomeRemetente, Solar.Core.MetroMessageBoxIcon.Critical, 0, "", "", False, False, "")
                 frmModalGlobal.ShowDialog()
                 txtNomeRemetente.Text = nomeRemetente
             End If
@@ -588,7 +588,7 @@ Public Class frmPrint
             txtAssunto.Text = frmModalGlobalImput.Text.Trim
         Else
             If txtAssunto.Text.Trim = "" Then
-                frmModalGlobal = New MetroMessageBox("O sistema decidirá por você !!!.", "Você poderia ter digitado neste campo UM ASSUNTO." & vbNewLine & "O sistema atribuirá o valor : " & assuntoEima, Solar.Core.MsgBoxStyle.Critical, 0, "", "", False, False, "")
+                frmModalGlobal = New MetroMessageBox("O sistema decidirá por você !!!.", "Você poderia ter digitado neste campo UM ASSUNTO." & vbNewLine & "O sistema atribuirá o valor : " & assuntoEima, Solar.Core.MetroMessageBoxIcon.Critical, 0, "", "", False, False, "")
                 frmModalGlobal.ShowDialog()
                 txtAssunto.Text = assuntoEima
             End If
@@ -600,7 +600,7 @@ Public Class frmPrint
             txtMensagem.Text = frmModalGlobalImput.Text.Trim
         Else
             If txtMensagem.Text.Trim = "" Then
-                frmModalGlobal = New MetroMessageBox("O sistema decidirá por você !!!.", "Você poderia ter digitado neste campo UMA MENSAGEM para quem vai receber o email." & vbNewLine & "O sistema atribuirá o valor : " & _Mensagem, Solar.Core.MsgBoxStyle.Critical, 0, "", "", False, False, "")
+                frmModalGlobal = New MetroMessageBox("O sistema decidirá por você !!!.", "Você poderia ter digitado neste campo UMA MENSAGEM para quem vai receber o email." & vbNewLine & "O sistema atribuirá o valor : " & _Mensagem, Solar.Core.MetroMessageBoxIcon.Critical, 0, "", "", False, False, "")
                 frmModalGlobal.ShowDialog()
                 txtMensagem.Text = _Mensagem
             End If
@@ -710,7 +710,7 @@ Public Class frmPrint
     Private Sub DoWork(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If TypeOf sender Is ToolStripButton Then
             If txtEmailpara.Items.Count = 0 Then
-                frmModalGlobal = New MetroMessageBox("Temos um problema.", "Não existem destinatários de email nesta solicitação, logo não será possível prosseguir.", Solar.Core.MsgBoxStyle.Exclamation, 0, "", "", False, False, "")
+                frmModalGlobal = New MetroMessageBox("Temos um problema.", "Não existem destinatários de email nesta solicitação, logo não será possível prosseguir.", Solar.Core.MetroMessageBoxIcon.Exclamation, 0, "", "", False, False, "")
                 frmModalGlobal.ShowDialog()
                 Exit Sub
             Else
