@@ -1,6 +1,10 @@
 Imports System.Data.OleDb
 Imports System.IO
 Imports StringDeConecao
+Imports Xunit
+
+' Windows Forms under Mono runs on one X connection: the tests that open forms run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' A new database made from the schema that ships with the program (053_Solar/src/Banco), set as
