@@ -5,7 +5,7 @@ Imports Cadastro.BLL
 ''' from the screen and data is loaded on print, or whether ds and the dates are supplied by the
 ''' caller.
 ''' </summary>
-Public Class frmParametro
+Public Class frmParametrosN
 
 #Region "Variaveis para a rotina de move o Form"
     ''' <summary>

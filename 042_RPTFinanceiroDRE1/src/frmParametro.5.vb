@@ -1,5 +1,5 @@
-Imports Solar.Extencao
-Imports Solar.Extencao.ExtencaoSolar
+Imports Extencoes_Solar.Solar.Extencao
+Imports Extencoes_Solar.Solar.Extencao.ExtencaoSolar
 Imports Solar.Core
 Imports Solar.Core.ConnectionStringHelper
 Imports EmailUnidanfe.BLL

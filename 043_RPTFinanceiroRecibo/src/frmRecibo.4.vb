@@ -1,4 +1,4 @@
-Imports Solar.Extencao.ExtencaoSolar
+Imports Extencoes_Solar.Solar.Extencao.ExtencaoSolar
 Imports System.Data.SqlClient
 Imports Cadastro.BLL
 Imports Key.BLL
@@ -175,6 +175,7 @@ Partial Public Class frmRecibo
 
         ' Printing stays disabled unless the clicked row has a document number.
         btnImprimir.Enabled = False
+        If e Is Nothing Then e = New DataGridViewCellEventArgs(dvDocumentos.CurrentCell.ColumnIndex, dvDocumentos.CurrentCell.RowIndex)
 
         If (e.RowIndex >= 0 AndAlso Not dvDocumentos.Rows(e.RowIndex).IsNewRow) AndAlso e.ColumnIndex >= 0 Then
 
@@ -428,8 +429,8 @@ Partial Public Class frmRecibo
                 Try
                     ' The first five characters are read as a person code, e.g. "00042 ..." gives
                     ' 42. Text that starts with letters gives 0 and no lookup is done.
-                    If Val(Solar.Extencao.ExtencaoSolar.Left(txtNClifor.Text.Trim, 5)) > 0 Then
-                        iClifor = CInt(Val(Solar.Extencao.ExtencaoSolar.Left(txtNClifor.Text.Trim, 5)))
+                    If Val(Extencoes_Solar.Solar.Extencao.ExtencaoSolar.Left(txtNClifor.Text.Trim, 5)) > 0 Then
+                        iClifor = CInt(Val(Extencoes_Solar.Solar.Extencao.ExtencaoSolar.Left(txtNClifor.Text.Trim, 5)))
                         RelacaoPessoa(iClifor, "")
                     End If
                 Catch ex As Exception

@@ -1,0 +1,11 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Layout rptRC5_.rpt: the received accounts grouped by client and due date. frmPrinterRC1 binds dtParametros, dtRecebidas1 and
+''' dtEmpresa of dsRecebidas1 to it. The layout file is not in the source; the report stand-in
+''' shows the bound tables.
+''' </summary>
+Public Class rptRC5_
+    Inherits ReportClass
+
+End Class
