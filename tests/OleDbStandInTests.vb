@@ -56,6 +56,17 @@ Public Class OleDbStandInTests
     End Sub
 
     <Fact>
+    Public Sub CommandKeepsRunningAfterItsTransactionIsCommitted()
+        Dim cmd = Comando("UPDATE VENDA SET VDoc = 30 WHERE Doc = 'NF1'", {})
+        cmd.Transaction = cn.BeginTransaction()
+        cmd.ExecuteNonQuery()
+        cmd.Transaction.Commit()
+        cmd.CommandText = "UPDATE VENDA SET VDoc = 40 WHERE Doc = 'NF1'"
+        cmd.ExecuteNonQuery()
+        Assert.Equal(40.0, CDbl(Consultar("SELECT VDoc FROM VENDA WHERE Doc = 'NF1'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub ParametersBindInOrderOfAppearanceWhateverTheirNames()
         Dim cmd = Comando("SELECT Doc, Desab FROM VENDA WHERE VDoc = @Doc AND Doc = ?", {20.0, "NC2"})
         Using r = cmd.ExecuteReader()

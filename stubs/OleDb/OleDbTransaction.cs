@@ -23,9 +23,11 @@ namespace System.Data.OleDb
 
         public override IsolationLevel IsolationLevel { get { return _level; } }
 
-        public override void Commit() { Run(Sqlite.Commit); }
+        // A finished transaction is forgotten, as OleDb does: commands that still hold it run
+        // outside any transaction.
+        public override void Commit() { Run(Sqlite.Commit); Sqlite = null; }
 
-        public override void Rollback() { Run(Sqlite.Rollback); }
+        public override void Rollback() { Run(Sqlite.Rollback); Sqlite = null; }
 
         private static void Run(Action a)
         {
@@ -35,7 +37,7 @@ namespace System.Data.OleDb
 
         protected override void Dispose(bool disposing)
         {
-            if (disposing) Sqlite.Dispose();
+            if (disposing) Sqlite?.Dispose();
             base.Dispose(disposing);
         }
     }
