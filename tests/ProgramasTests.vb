@@ -73,4 +73,14 @@ Public Class ProgramasTests
         trabalho.Invoke(monitor, {Nothing, New ComponentModel.DoWorkEventArgs(Nothing)})
         Assert.True(Consultar("SELECT * FROM CX_BANCO").Columns.Contains("Venda"))
     End Sub
+
+    <Fact>
+    Public Sub ComandaWindowBecomesVisibleWhenLoaded()
+        Using janela As New View_COMANDA_2018.frmGerenciar()
+            Assert.Equal(0.0, janela.Opacity)
+            janela.Show()
+            Application.DoEvents()
+            Assert.Equal(1.0, janela.Opacity)
+        End Using
+    End Sub
 End Class
